@@ -1,0 +1,10 @@
+#!/usr/bin/env bash
+# Builds and starts Inventory Manager under Mono, with its stand-ins (see README.md).
+. "$(dirname "$0")/common.sh"
+install_packages
+build
+printer
+database "$APP"
+standins "$APP"
+cd "$APP"
+if [ -n "${DISPLAY:-}" ]; then mono InventoryManager.exe; else xvfb-run -a mono InventoryManager.exe; fi

@@ -1,0 +1,21 @@
+#!/usr/bin/env bash
+# Builds everything and runs the tests under Mono and Xvfb; the last line counts passed and failed.
+. "$(dirname "$0")/common.sh"
+install_packages
+build
+printer
+TESTS=$ROOT/tests/bin/Release
+database "$TESTS"
+standins "$TESTS"
+cd "$TESTS"
+RUNNER=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472)/xunit.console.exe
+set +e
+xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" InventoryManager.Tests.dll -parallel none -xml results.xml "$@"
+rc=$?
+set -e
+python3 - results.xml <<'PY'
+import sys, xml.etree.ElementTree as ET
+a = ET.parse(sys.argv[1]).getroot().find('assembly')
+print(f"{a.get('passed')} passed, {a.get('failed')} failed")
+PY
+exit $rc
