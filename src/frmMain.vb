@@ -157,8 +157,8 @@ Public Class frmMain
 
         ' Quotes let paths with spaces reach BackupFile.exe as single arguments. The /folder1 and
         ' /folder1folder arguments appear only in this variant.
-        Dim backupAppSTR As String = CurrentFolder & "\BackupFile.exe /orig1:" & """" & db1 & """" & " /orig2:" & """" & db1log & """" & " /folder1:" & """" & imagesFolder & """" & " /folder1folder:" & """" & "images" & """" & " /zip:" & """" & zipFile & ""
-        Dim backupAppSTRNOPicture As String = CurrentFolder & "\BackupFile.exe /orig1:" & """" & db1 & """" & " /orig2:" & """" & db1log & """" & " /zip:" & """" & zipFile & ""
+        Dim backupAppSTR As String = CurrentFolder & "\BackupFile.exe /orig1:" & """" & db1 & """" & " /orig2:" & """" & db1log & """" & " /folder1:" & """" & imagesFolder & """" & " /folder1folder:" & """" & "images" & """" & " /zip:" & """" & zipFile & """"
+        Dim backupAppSTRNOPicture As String = CurrentFolder & "\BackupFile.exe /orig1:" & """" & db1 & """" & " /orig2:" & """" & db1log & """" & " /zip:" & """" & zipFile & """"
         ' Shell returns without waiting, so the application can exit while BackupFile.exe is still
         ' copying the open database files.
         If imagesFolder <> "" Then
