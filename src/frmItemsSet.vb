@@ -21,25 +21,25 @@ Public Class frmItemsSet
 
     Private Sub frmItemsSet_Load(sender As Object, e As EventArgs) Handles Me.Load
         isLoading = True
-        Try
-            DataGridView1.DefaultCellStyle.WrapMode = DataGridViewTriState.[True]
-            DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.DisplayedCells
+        txtBarcode.Text = ""
+        cbxAllTypes.Checked = True
 
+        DataGridView1.DefaultCellStyle.WrapMode = DataGridViewTriState.[True]
+        DataGridView1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.DisplayedCells
+
+        Try
             ' The types table is filled first because cboTypes is bound to it.
             Me.InventoryTypesTableAdapter.Fill(Me.DataSet1.InventoryTypes)
             Me.InventoryItemsTableAdapter.Fill(Me.DataSet1.InventoryItems)
-
-            ' Column order/width and window bounds first, then the visibility chosen in
-            ' Show/Hide Columns.
-            LoadColumns()
-            LoadColumnsVisible()
-
-            txtBarcode.Text = ""
-            cbxAllTypes.Checked = True
-            cboTypes.Enabled = False
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
+
+        ' Column order/width and window bounds first, then the visibility chosen in Show/Hide
+        ' Columns. Both run even when the fill failed, so closing never saves over them.
+        LoadColumns()
+        LoadColumnsVisible()
+
         isLoading = False
         sFilterItems()
     End Sub
