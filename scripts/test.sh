@@ -8,9 +8,13 @@ TESTS=$ROOT/tests/bin/Release
 database "$TESTS"
 standins "$TESTS"
 cd "$TESTS"
-RUNNER=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472)/xunit.console.exe
+# The runner runs from the tests' folder with the program's configuration, which Mono reads
+# from the entry program's .config.
+cp ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/* .
+cp InventoryManager.Tests.dll.config xunit.console.exe.config
+rm -f results.xml
 set +e
-xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" InventoryManager.Tests.dll -parallel none -xml results.xml "$@"
+xvfb-run -a -s "-screen 0 1280x1024x24" mono xunit.console.exe InventoryManager.Tests.dll -parallel none -noappdomain -xml results.xml "$@"
 rc=$?
 set -e
 python3 - results.xml <<'PY'

@@ -34,6 +34,8 @@ Public Class frmItemsSet
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
+        ' Mono leaves a bound combo unselected when its rows arrive after the binding.
+        If cboTypes.SelectedIndex < 0 AndAlso cboTypes.Items.Count > 0 Then cboTypes.SelectedIndex = 0
 
         ' Column order/width and window bounds first, then the visibility chosen in Show/Hide
         ' Columns. Both run even when the fill failed, so closing never saves over them.
@@ -233,8 +235,13 @@ Public Class frmItemsSet
                         CurrentIndex = DataGridView1.Rows.Count - 1
                     End If
                     DataGridView1.Rows(CurrentIndex).Selected = True
-                    Dim firstCol As DataGridViewColumn = DataGridView1.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
-                    DataGridView1.CurrentCell = DataGridView1(firstCol.Index, CurrentIndex)
+                    ' Any visible cell will do (under Mono GetFirstColumn(Visible) gives Nothing).
+                    For Each col As DataGridViewColumn In DataGridView1.Columns
+                        If col.Visible Then
+                            DataGridView1.CurrentCell = DataGridView1(col.Index, CurrentIndex)
+                            Exit For
+                        End If
+                    Next
                 End If
             End If
 

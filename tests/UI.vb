@@ -21,20 +21,25 @@ Friend Module UI
             ready.WaitOne()
         End If
         Dim failure As Exception = Nothing
-        host.Invoke(Sub()
+        ' BeginInvoke, since Mono's Invoke may run the body on the calling thread.
+        host.EndInvoke(host.BeginInvoke(Sub()
+                        ' As the application framework does, so that background work reports back
+                        ' here (Mono drops the context when a nested modal loop ends).
+                        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
                         Try
                             body()
                         Catch ex As Exception
                             failure = ex
                         End Try
-                    End Sub)
+                    End Sub))
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
-    ' One step: when a window of type T is the topmost, act on it.
-    Function [Step](Of T As Form)(act As Action(Of T)) As Func(Of Form, Boolean)
+    ' One step: when a window of type T is the topmost (and ready, if that is given), act on it.
+    Function [Step](Of T As Form)(act As Action(Of T), Optional ready As Func(Of T, Boolean) = Nothing) As Func(Of Form, Boolean)
         Return Function(f)
                    If Not TypeOf f Is T Then Return False
+                   If ready IsNot Nothing AndAlso Not ready(CType(f, T)) Then Return False
                    f.BeginInvoke(Sub() act(CType(f, T)))
                    Return True
                End Function
@@ -67,10 +72,11 @@ Friend Module UI
                                        If isBox Then answered.Add(top)
                                    ElseIf isBox Then
                                        problem = If(problem, "Unexpected message: " & BoxText(top))
+                                       Console.WriteLine(problem)
                                        answered.Add(top)
                                        top.DialogResult = DialogResult.Cancel
                                    ElseIf Date.Now >= deadline AndAlso top.Modal Then
-                                       problem = If(problem, "Step not reached on " & top.Name)
+                                       problem = If(problem, "Step not reached on " & top.Name & " (open: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name & If(f.Visible, "+", "-") & If(f.InvokeRequired, "@", ""))) & ")")
                                        top.Close()
                                    End If
                                End Sub
