@@ -9,7 +9,7 @@ export MONO_IOMAP=all
 export DOTNET_CLI_TELEMETRY_OPTOUT=1 DOTNET_NOLOGO=1
 
 install_packages() {
-    local need=(mono-complete xvfb xauth cups printer-driver-cups-pdf xdg-utils)
+    local need=(mono-complete xvfb xauth openbox cups printer-driver-cups-pdf xdg-utils)
     if ! dpkg -s "${need[@]}" >/dev/null 2>&1; then
         apt-get update -q
         DEBIAN_FRONTEND=noninteractive apt-get install -y -q "${need[@]}"
@@ -38,6 +38,12 @@ database() {
         mkdir -p "$1/data/Backup"
         dotnet "$SQL" --script "$ROOT/src/data/InvManDB1.sql" --db "$1/data/Backup/InvManDB1.mdf"
     fi
+}
+
+# Runs a command on a new Xvfb display with a window manager (openbox), as on a desktop:
+# forms are activated only where a window manager gives them the focus.
+on_xvfb() {
+    xvfb-run -a -s "-screen 0 1280x1024x24" bash -c 'openbox >/dev/null 2>&1 & sleep 0.5; "$@"' on_xvfb "$@"
 }
 
 # $1: the folder the SQL Server stand-in serves. Both stand-ins stop when the script ends.

@@ -7,4 +7,4 @@ printer
 database "$APP"
 standins "$APP"
 cd "$APP"
-if [ -n "${DISPLAY:-}" ]; then mono InventoryManager.exe; else xvfb-run -a mono InventoryManager.exe; fi
+if [ -n "${DISPLAY:-}" ]; then mono InventoryManager.exe; else on_xvfb mono InventoryManager.exe; fi

@@ -14,7 +14,7 @@ cp ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/* .
 cp InventoryManager.Tests.dll.config xunit.console.exe.config
 rm -f results.xml
 set +e
-xvfb-run -a -s "-screen 0 1280x1024x24" mono xunit.console.exe InventoryManager.Tests.dll -parallel none -noappdomain -xml results.xml "$@"
+on_xvfb mono xunit.console.exe InventoryManager.Tests.dll -parallel none -noappdomain -xml results.xml "$@"
 rc=$?
 set -e
 python3 - results.xml <<'PY'
