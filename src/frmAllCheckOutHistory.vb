@@ -421,7 +421,7 @@ Public Class frmAllCheckOutHistory
                                     CurrentIndex = CurrentIndex - 1
                                 End If
                                 DataGridView1.Rows(CurrentIndex).Selected = True
-                                Dim firstCol As DataGridViewColumn = DataGridView1.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+                                Dim firstCol As DataGridViewColumn = DataGridView1.Columns.FirstVisibleColumn()
                                 DataGridView1.CurrentCell = CType(DataGridView1(firstCol.Index, CurrentIndex), DataGridViewCell)
                             End If
 
@@ -495,7 +495,7 @@ Public Class frmAllCheckOutHistory
                (ht.Type = DataGridViewHitTestType.Cell AndAlso ht.RowIndex >= 0) Then
                 DataGridView1.ClearSelection()
                 DataGridView1.Rows(ht.RowIndex).Selected = True
-                Dim firstCol As DataGridViewColumn = DataGridView1.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+                Dim firstCol As DataGridViewColumn = DataGridView1.Columns.FirstVisibleColumn()
                 DataGridView1.CurrentCell = CType(DataGridView1(firstCol.Index, ht.RowIndex), DataGridViewCell)
                 ' Check what menu items should be accessible based on selected index
                 sDeletableOrCheckInAvail()
@@ -547,7 +547,7 @@ Public Class frmAllCheckOutHistory
 
                 ' Reselect appropriate row and scroll to first visible cell
                 DataGridView1.Rows(CurrentIndex).Selected = True
-                Dim firstCol As DataGridViewColumn = DataGridView1.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+                Dim firstCol As DataGridViewColumn = DataGridView1.Columns.FirstVisibleColumn()
                 DataGridView1.CurrentCell = CType(DataGridView1(firstCol.Index, CurrentIndex), DataGridViewCell)
                 Me.Cursor = Cursors.Default
             End If
@@ -727,7 +727,7 @@ Public Class frmAllCheckOutHistory
 
                 ' Reselect appropriate row and scroll to first visible cell
                 DataGridView1.Rows(CurrentIndex).Selected = True
-                Dim firstCol As DataGridViewColumn = DataGridView1.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+                Dim firstCol As DataGridViewColumn = DataGridView1.Columns.FirstVisibleColumn()
                 DataGridView1.CurrentCell = CType(DataGridView1(firstCol.Index, CurrentIndex), DataGridViewCell)
 
                 sDeletableOrCheckInAvail()

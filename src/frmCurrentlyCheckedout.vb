@@ -352,7 +352,7 @@ Public Class frmCurrentlyCheckedout
             If ht.Type = Windows.Forms.DataGridViewHitTestType.RowHeader OrElse ht.Type = Windows.Forms.DataGridViewHitTestType.Cell AndAlso ht.RowIndex >= 0 Then
                 DataGridView1.ClearSelection()
                 Me.DataGridView1.Rows(ht.RowIndex).Selected = True
-                Dim firstVisibleColumn As DataGridViewColumn = DataGridView1.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+                Dim firstVisibleColumn As DataGridViewColumn = DataGridView1.Columns.FirstVisibleColumn()
 
                 ' Making the clicked row current lets sCheckForItems read that row's
                 ' PermanentCheckOut value before the menu opens.
@@ -409,7 +409,7 @@ Public Class frmCurrentlyCheckedout
                     ' selects row 2, and row 0 stays at 0.
                     If idx > 0 Then idx -= 1 'if the current index is greater than 0, subtract 1 from idx
                     Me.DataGridView1.Rows(idx).Selected = True ' set the selection to the idx, limiting the out of range error we were getting before.
-                    Dim firstVisibleColumn As DataGridViewColumn = DataGridView1.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+                    Dim firstVisibleColumn As DataGridViewColumn = DataGridView1.Columns.FirstVisibleColumn()
                     DataGridView1.CurrentCell = CType(DataGridView1(firstVisibleColumn.Index, idx), DataGridViewCell) ' item to set as current cell
 
                 End If
@@ -583,7 +583,7 @@ Public Class frmCurrentlyCheckedout
                 'sync with the currently checked out items data.
                 If Me.DataGridView1.Rows.Count > 0 Then ' if there is at least one row
                     Me.DataGridView1.Rows(idx).Selected = True ' set the selection to the idx, limiting the out of range error we were getting before.
-                    Dim firstVisibleColumn As DataGridViewColumn = DataGridView1.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+                    Dim firstVisibleColumn As DataGridViewColumn = DataGridView1.Columns.FirstVisibleColumn()
                     DataGridView1.CurrentCell = CType(DataGridView1(firstVisibleColumn.Index, idx), DataGridViewCell) ' item to set as current cell
 
                 End If

@@ -494,11 +494,11 @@ Public Class frmItemsEdit
             ' the refilled list, so the row above its old index is selected.
             If cboTypes.SelectedValue <> origTypeID And frmItemsSet.cbxAllTypes.Checked = False And frmItemsSet.DataGridView1.Rows.Count > 1 Then
                 frmItemsSet.DataGridView1.Rows(origRow - 1).Selected = True
-                frmItemsSet.DataGridView1.CurrentCell = frmItemsSet.DataGridView1(frmItemsSet.DataGridView1.FirstDisplayedCell.ColumnIndex, origRow - 1)
+                frmItemsSet.DataGridView1.CurrentCell = frmItemsSet.DataGridView1(frmItemsSet.DataGridView1.Columns.FirstVisibleColumn().Index, origRow - 1)
             Else
                 If frmItemsSet.DataGridView1.Rows.Count > 0 Then
                     frmItemsSet.DataGridView1.Rows(origRow).Selected = True
-                    frmItemsSet.DataGridView1.CurrentCell = frmItemsSet.DataGridView1(frmItemsSet.DataGridView1.FirstDisplayedCell.ColumnIndex, origRow)
+                    frmItemsSet.DataGridView1.CurrentCell = frmItemsSet.DataGridView1(frmItemsSet.DataGridView1.Columns.FirstVisibleColumn().Index, origRow)
                 End If
             End If
 

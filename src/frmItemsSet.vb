@@ -235,13 +235,7 @@ Public Class frmItemsSet
                         CurrentIndex = DataGridView1.Rows.Count - 1
                     End If
                     DataGridView1.Rows(CurrentIndex).Selected = True
-                    ' Any visible cell will do (under Mono GetFirstColumn(Visible) gives Nothing).
-                    For Each col As DataGridViewColumn In DataGridView1.Columns
-                        If col.Visible Then
-                            DataGridView1.CurrentCell = DataGridView1(col.Index, CurrentIndex)
-                            Exit For
-                        End If
-                    Next
+                    DataGridView1.CurrentCell = DataGridView1(DataGridView1.Columns.FirstVisibleColumn().Index, CurrentIndex)
                 End If
             End If
 

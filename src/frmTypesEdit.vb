@@ -48,7 +48,7 @@ Public Class frmTypesEdit
             frmTypesSet.InventoryTypesTableAdapter.Update(txtName.Text, txtDescription.Text, ItemID, origName, origDesc, ItemID)
             frmTypesSet.InventoryTypesTableAdapter.Fill(frmTypesSet.DataSet1.InventoryTypes)
             frmTypesSet.DataGridView1.Rows.Item(iCurRow).Selected = True
-            Dim targetColumn As DataGridViewColumn = frmTypesSet.DataGridView1.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+            Dim targetColumn As DataGridViewColumn = frmTypesSet.DataGridView1.Columns.FirstVisibleColumn()
             frmTypesSet.DataGridView1.CurrentCell = frmTypesSet.DataGridView1(targetColumn.Index, iCurRow)
         Catch ex As Exception
             MsgBox(ex.Message)

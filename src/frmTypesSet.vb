@@ -440,7 +440,7 @@ Public Class frmTypesSet
 
                 ' Set focus to first visible cell in the row
 
-                Dim col As DataGridViewColumn = DataGridView1.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+                Dim col As DataGridViewColumn = DataGridView1.Columns.FirstVisibleColumn()
                 columnIndex = col.Index
 
                 ' The current cell moves with the selection so the row is also the binding
