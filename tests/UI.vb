@@ -5,12 +5,15 @@ Imports System.Threading
 ' dialogs and message boxes that a job opens are answered by steps, so a test never waits on one.
 Friend Module UI
     Private host As Form
+    ' What a step, or an event handler of the program, threw while the steps ran.
+    Private thrown As Exception
 
     ' Runs the body on the UI thread that all tests share, and rethrows what it throws.
     Sub Run(body As Action)
         If host Is Nothing Then
             Dim ready As New ManualResetEvent(False)
             Dim t As New Thread(Sub()
+                                    AddHandler Application.ThreadException, Sub(s, e) thrown = If(thrown, e.Exception)
                                     host = New Form With {.ShowInTaskbar = False, .Opacity = 0}
                                     AddHandler host.Load, Sub() ready.Set()
                                     Application.Run(host)
@@ -40,7 +43,13 @@ Friend Module UI
         Return Function(f)
                    If Not TypeOf f Is T Then Return False
                    If ready IsNot Nothing AndAlso Not ready(CType(f, T)) Then Return False
-                   f.BeginInvoke(Sub() act(CType(f, T)))
+                   f.BeginInvoke(Sub()
+                                     Try
+                                         act(CType(f, T))
+                                     Catch ex As Exception
+                                         thrown = If(thrown, ex)
+                                     End Try
+                                 End Sub)
                    Return True
                End Function
     End Function
@@ -60,6 +69,7 @@ Friend Module UI
     Sub Drive(action As Action, ParamArray steps() As Func(Of Form, Boolean))
         Dim pending As New Queue(Of Func(Of Form, Boolean))(steps)
         Dim problem As String = Nothing
+        thrown = Nothing
         Dim answered As New HashSet(Of Form)
         Dim deadline = Date.Now.AddSeconds(30)
         Dim timer As New Windows.Forms.Timer With {.Interval = 150}
@@ -67,23 +77,24 @@ Friend Module UI
                                    Dim top = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f IsNot host)
                                    If top Is Nothing OrElse answered.Contains(top) Then Return
                                    Dim isBox = top.GetType().Name = "MessageBoxForm"
-                                   If pending.Count > 0 AndAlso Date.Now < deadline AndAlso pending.Peek()(top) Then
+                                   If pending.Count > 0 AndAlso Date.Now < deadline AndAlso thrown Is Nothing AndAlso pending.Peek()(top) Then
                                        pending.Dequeue()
                                        If isBox Then answered.Add(top)
                                    ElseIf isBox Then
                                        problem = If(problem, "Unexpected message: " & BoxText(top))
-                                       Console.WriteLine(problem)
                                        answered.Add(top)
                                        top.DialogResult = DialogResult.Cancel
+                                   ElseIf thrown IsNot Nothing AndAlso top.Modal Then
+                                       top.Close()
                                    ElseIf Date.Now >= deadline AndAlso top.Modal Then
-                                       problem = If(problem, "Step not reached on " & top.Name & " (open: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name & If(f.Visible, "+", "-") & If(f.InvokeRequired, "@", ""))) & ")")
+                                       problem = If(problem, "Step not reached on " & top.Name & " (open: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name & If(f.Visible, "+", "-"))) & ")")
                                        top.Close()
                                    End If
                                End Sub
         timer.Start()
         Try
             action()
-            While pending.Count > 0 AndAlso Date.Now < deadline
+            While pending.Count > 0 AndAlso Date.Now < deadline AndAlso thrown Is Nothing
                 Application.DoEvents()
                 Thread.Sleep(20)
             End While
@@ -91,6 +102,7 @@ Friend Module UI
             timer.Stop()
             timer.Dispose()
         End Try
+        If thrown IsNot Nothing Then Throw New Exception(thrown.Message, thrown)
         If problem Is Nothing AndAlso pending.Count > 0 Then problem = pending.Count & " step(s) not reached"
         If problem IsNot Nothing Then Throw New Exception(problem)
     End Sub
