@@ -46,10 +46,11 @@ on_xvfb() {
     xvfb-run -a -s "-screen 0 1280x1024x24" bash -c 'openbox >/dev/null 2>&1 & sleep 0.5; "$@"' on_xvfb "$@"
 }
 
-# $1: the folder the SQL Server stand-in serves. Both stand-ins stop when the script ends.
+# $1: the folder the SQL Server stand-in serves; $2: the web stand-in's files (default: its own).
+# Both stand-ins stop when the script ends.
 standins() {
     dotnet "$SQL" --root "$1" --port 1433 & local sql=$!
-    dotnet "$WEB" --port 8080 & local web=$!
+    dotnet "$WEB" --port 8080 ${2:+--root "$2"} & local web=$!
     trap "kill $sql $web 2>/dev/null || true" EXIT
     for i in $(seq 100); do
         (exec 3<>/dev/tcp/127.0.0.1/1433) 2>/dev/null && (exec 3<>/dev/tcp/127.0.0.1/8080) 2>/dev/null && break

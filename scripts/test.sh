@@ -6,7 +6,9 @@ build
 printer
 TESTS=$ROOT/tests/bin/Release
 database "$TESTS"
-standins "$TESTS"
+# The tests change what the web stand-in serves in their own copy of its files.
+rm -rf "$TESTS/www" && cp -r "$ROOT/stubs/UpdateServer/www" "$TESTS/www"
+standins "$TESTS" "$TESTS/www"
 cd "$TESTS"
 # The runner runs from the tests' folder with the program's configuration, which Mono reads
 # from the entry program's .config.
