@@ -242,7 +242,8 @@ Public Class frmAllCheckOutHistory
 
                         ' This is reassigned for every visible column, so the header height kept
                         ' is the measured height of the last visible column's header text plus 11.
-                        iHeaderHeight = CInt(e.Graphics.MeasureString(GridCol.HeaderText, GridCol.InheritedStyle.Font, iTmpWidth).Height) + 11
+                        ' The grid's style, which the columns inherit on .NET: Mono's column InheritedStyle has no font.
+                        iHeaderHeight = CInt(e.Graphics.MeasureString(GridCol.HeaderText, DataGridView1.DefaultCellStyle.Font, iTmpWidth).Height) + 11
 
                         ' Save width and height of headers
                         arrColumnLefts.Add(iLeftMargin)
@@ -287,7 +288,7 @@ Public Class frmAllCheckOutHistory
                             If GridCol.Visible Then
                                 e.Graphics.FillRectangle(New SolidBrush(Drawing.Color.LightGray), New Rectangle(CType(arrColumnLefts(iCount), Integer), iTopMargin, CType(arrColumnWidths(iCount), Integer), iHeaderHeight))
                                 e.Graphics.DrawRectangle(Pens.Black, New Rectangle(CType(arrColumnLefts(iCount), Integer), iTopMargin, CType(arrColumnWidths(iCount), Integer), iHeaderHeight))
-                                e.Graphics.DrawString(GridCol.HeaderText, GridCol.InheritedStyle.Font, New SolidBrush(GridCol.InheritedStyle.ForeColor), New RectangleF(CType(arrColumnLefts(iCount), Integer), iTopMargin, CType(arrColumnWidths(iCount), Integer), iHeaderHeight), strFormat)
+                                e.Graphics.DrawString(GridCol.HeaderText, DataGridView1.DefaultCellStyle.Font, New SolidBrush(DataGridView1.DefaultCellStyle.ForeColor), New RectangleF(CType(arrColumnLefts(iCount), Integer), iTopMargin, CType(arrColumnWidths(iCount), Integer), iHeaderHeight), strFormat)
                                 iCount += 1
                             End If
                         Next

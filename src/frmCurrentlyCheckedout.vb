@@ -208,7 +208,8 @@ Public Class frmCurrentlyCheckedout
                         ' wide.
                         iTmpWidth = Math.Floor(fTmpColumnWidth * (e.MarginBounds.Width / iTotalWidth))
 
-                        iHeaderHeight = e.Graphics.MeasureString(GridCol.HeaderText, GridCol.InheritedStyle.Font, iTmpWidth).Height + 11
+                        ' The grid's style, which the columns inherit on .NET: Mono's column InheritedStyle has no font.
+                        iHeaderHeight = e.Graphics.MeasureString(GridCol.HeaderText, DataGridView1.DefaultCellStyle.Font, iTmpWidth).Height + 11
 
                         'Save width and height of headers
                         arrColumnLefts.Add(iLeftMargin)
@@ -252,7 +253,7 @@ Public Class frmCurrentlyCheckedout
 
                             e.Graphics.DrawRectangle(Pens.Black, New Rectangle(arrColumnLefts(iCount), iTopMargin, arrColumnWidths(iCount), iHeaderHeight))
 
-                            e.Graphics.DrawString(GridCol.HeaderText, GridCol.InheritedStyle.Font, New SolidBrush(GridCol.InheritedStyle.ForeColor), New Rectangle(arrColumnLefts(iCount), iTopMargin, arrColumnWidths(iCount), iHeaderHeight), strFormat)
+                            e.Graphics.DrawString(GridCol.HeaderText, DataGridView1.DefaultCellStyle.Font, New SolidBrush(DataGridView1.DefaultCellStyle.ForeColor), New Rectangle(arrColumnLefts(iCount), iTopMargin, arrColumnWidths(iCount), iHeaderHeight), strFormat)
 
                             iCount += 1
                         End If
