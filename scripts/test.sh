@@ -10,13 +10,10 @@ database "$TESTS"
 rm -rf "$TESTS/www" && cp -r "$ROOT/stubs/UpdateServer/www" "$TESTS/www"
 standins "$TESTS" "$TESTS/www"
 cd "$TESTS"
-# The runner runs from the tests' folder with the program's configuration, which Mono reads
-# from the entry program's .config.
 cp ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/* .
-cp InventoryManager.Tests.dll.config xunit.console.exe.config
 rm -f results.xml
 set +e
-on_xvfb mono xunit.console.exe InventoryManager.Tests.dll -parallel none -noappdomain -xml results.xml "$@"
+on_xvfb mono InventoryManager.Tests.exe InventoryManager.Tests.exe -parallel none -noappdomain -xml results.xml "$@"
 rc=$?
 set -e
 python3 - results.xml <<'PY'

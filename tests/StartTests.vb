@@ -11,4 +11,95 @@ Public Class StartTests
                    Assert.Matches("^(\w{5}-){4}\w{5}$", Forms.frmMain.RegistrationCode)
                End Sub)
     End Sub
+
+    ' The splash's probe and migrations leave the shipped schema as it is and add a missing
+    ' column; an unexpected message fails the start.
+    <Fact>
+    Public Sub StartMigrationsKeepTheSchemaAndAddAMissingColumn()
+        UI.Run(Sub()
+                   Program.Start()
+                   Dim shipped = Columns()
+                   Assert.Contains("ChkOutNotes varchar(500) 0", shipped)
+                   Restart()
+                   Assert.Equal(shipped, Columns())
+                   Db.Exec("ALTER TABLE CheckOutInfo DROP COLUMN ChkOutNotes")
+                   Assert.DoesNotContain(Columns(), Function(c) c.StartsWith("ChkOutNotes "))
+                   Restart()
+                   Assert.Equal(shipped, Columns())
+                   Assert.True(Forms.frmMain.Visible)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RegistrationScreenRefusesAWrongSerial()
+        UI.Run(Sub()
+                   Program.Start()
+                   UI.Drive(Sub() Forms.frmMain.btnCheckOutHistory.PerformClick(),
+                            UI.Step(Of frmAllCheckOutHistory)(Sub(f) f.btnRegisterNow.PerformClick()),
+                            UI.Step(Of frmRegisterProduct)(Sub(f)
+                                                               Assert.Matches("^(\w{5}-){4}\w{5}$", f.txtRegistrationCode.Text)
+                                                               Assert.Equal(Forms.frmMain.RegistrationCode, f.txtRegistrationCode.Text)
+                                                               f.txtSerialNumber.Text = "ABCDE-FGHIJKLMNOPQRST"
+                                                               Assert.True(f.imgX.Visible)
+                                                               Assert.False(f.imgCheck.Visible)
+                                                               Assert.False(f.btnRegister.Enabled)
+                                                               f.btnLater.PerformClick()
+                                                           End Sub),
+                            UI.Step(Of frmAllCheckOutHistory)(Sub(f) f.Close()))
+                   Assert.False(Forms.frmRegisterProduct.Visible)
+                   Assert.False(Forms.frmMain.Registered)
+                   UI.Drive(Sub() Forms.frmMain.LicenseInfoToolStripMenuItem.PerformClick(),
+                            UI.Step(Of frmLicenseInfo)(Sub(f)
+                                                           Assert.Equal("Unregistered", f.lblRegistrationStatus.Text)
+                                                           Assert.True(f.btnBuyNow.Visible)
+                                                           f.Close()
+                                                       End Sub))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExitAsksUnlessTheQuestionIsSuppressed()
+        UI.Run(Sub()
+                   Program.Start()
+                   Try
+                       MySettings.Default.SuppressExitMessage = False
+                       Dim texts As New List(Of String)
+                       UI.Drive(Sub() Forms.frmMain.ExitToolStripMenuItem.PerformClick(), UI.Box(DialogResult.No, texts))
+                       Assert.Equal("Are you sure want to exit?", texts.Single())
+                       Assert.True(Forms.frmMain.Visible)
+                       MySettings.Default.SuppressExitMessage = True
+                       UI.Drive(Sub() Forms.frmMain.ExitToolStripMenuItem.PerformClick())
+                       Assert.False(Forms.frmMain.Visible)
+                   Finally
+                       MySettings.Default.SuppressExitMessage = False
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTitleAndVersion()
+        UI.Run(Sub()
+                   Program.Start()
+                   UI.Drive(Sub() Forms.frmMain.AboutToolStripMenuItem.PerformClick(),
+                            UI.Step(Of frmAbout)(Sub(f)
+                                                     Assert.Equal("About Inventory Manager", f.Text)
+                                                     Assert.Equal("Inventory Manager", f.lblTitle.Text)
+                                                     Assert.Equal("Version 1.0.0.0", f.lblVersion.Text)
+                                                     f.btnOK.PerformClick()
+                                                 End Sub))
+               End Sub)
+    End Sub
+
+    ' The columns of CheckOutInfo as the stand-in's SQLite file holds them: name, type, not null.
+    Private Function Columns() As String()
+        Return CStr(Db.Scalar("SELECT group_concat(name || ' ' || type || ' ' || [notnull], '|') FROM pragma_table_info('CheckOutInfo')")).Split("|"c).OrderBy(Function(c) c).ToArray()
+    End Function
+
+    ' Closes the main window without the exit question and starts the program again.
+    Private Sub Restart()
+        MySettings.Default.SuppressExitMessage = True
+        UI.Drive(Sub() Forms.frmMain.Close())
+        MySettings.Default.SuppressExitMessage = False
+        Program.Start()
+    End Sub
 End Class
