@@ -24,7 +24,7 @@ Public Class frmImage
                 Dim bmpImage As Bitmap = Nothing
                 ' Image.FromFile keeps the file locked until disposed, so the picture is copied
                 ' and the source released.
-                Using bmpSource As Bitmap = CType(Image.FromFile(strPath), Bitmap)
+                Using bmpSource As Bitmap = CType(Image.FromFile(strPath.Replace("\"c, IO.Path.DirectorySeparatorChar)), Bitmap)
                     bmpImage = New Bitmap(bmpSource)
                 End Using
                 PictureBox1.Image = bmpImage

@@ -865,7 +865,7 @@ Public Class frmItemsAdd
             g.DrawImage(NewImage, New Rectangle(0, 0, RszImage, RszImageHt), New Rectangle(0, 0, NewImage.Width, NewImage.Height), GraphicsUnit.Pixel)
             g.Dispose()
 
-            ResizedImage.Save(filepath & "\" & InsertedID & ".jpg", Imaging.ImageFormat.Jpeg)
+            ResizedImage.Save((filepath & "\" & InsertedID & ".jpg").Replace("\"c, IO.Path.DirectorySeparatorChar), Imaging.ImageFormat.Jpeg)
 
             Dim gThumbs As Graphics = Graphics.FromImage(ResizedImageThumb)
 
@@ -875,7 +875,7 @@ Public Class frmItemsAdd
             gThumbs.DrawImage(NewImage, New Rectangle(0, 0, RszImageThumb, RszImageHtThumb), New Rectangle(0, 0, NewImage.Width, NewImage.Height), GraphicsUnit.Pixel)
             gThumbs.Dispose()
 
-            ResizedImageThumb.Save(filepaththumbs & "\th_" & InsertedID & ".jpg", Imaging.ImageFormat.Jpeg)
+            ResizedImageThumb.Save((filepaththumbs & "\th_" & InsertedID & ".jpg").Replace("\"c, IO.Path.DirectorySeparatorChar), Imaging.ImageFormat.Jpeg)
 
             NewImage.Dispose()
 

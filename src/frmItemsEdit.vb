@@ -356,7 +356,7 @@ Public Class frmItemsEdit
 
                 ' Copying into a new Bitmap lets the Using block dispose the loaded image, so the
                 ' thumbnail file is not held open while it is shown.
-                Using img As Bitmap = Image.FromFile(My.Settings.ImagePath & "\thumbs\th_" & id & ".jpg")
+                Using img As Bitmap = Image.FromFile((My.Settings.ImagePath & "\thumbs\th_" & id & ".jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
                     newImage = New Bitmap(img)
                 End Using
 
@@ -897,14 +897,14 @@ Public Class frmItemsEdit
                             ' Always written as JPEG named by item ID, whatever the source format.
                             ' The thumbnail below uses the thumbs folder and th_ prefix that
                             ' sFillImageBox looks for.
-                            imgResized.Save(imagesFolder & "\" & ItemID & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                            imgResized.Save((imagesFolder & "\" & ItemID & ".jpg").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
 
                             Dim imgGraphicTH As Graphics = Graphics.FromImage(imgThumb)
                             imgGraphicTH.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
                             imgGraphicTH.DrawImage(img, New Rectangle(0, 0, newerWidthTH, newerHeightTH), New Rectangle(0, 0, img.Width, img.Height), GraphicsUnit.Pixel)
                             imgGraphicTH.Dispose()
 
-                            imgThumb.Save(thumbsFolder & "\" & "th_" & ItemID & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                            imgThumb.Save((thumbsFolder & "\" & "th_" & ItemID & ".jpg").Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
 
                             img.Dispose()
                             imgResized.Dispose()
@@ -933,7 +933,7 @@ Public Class frmItemsEdit
     End Sub
 
     Private Sub sDeleteImage()
-        Dim curFile As String = My.Settings.ImagePath & "\images\" & ItemID & ".jpg"
+        Dim curFile As String = My.Settings.ImagePath & "\" & ItemID & ".jpg"
         Dim curTHFile As String = My.Settings.ImagePath & "\thumbs\" & "th_" & ItemID & ".jpg"
 
         Try

@@ -121,8 +121,9 @@ Public Class frmItemsSet
                     Filtered = False
                 End If
             Else
-                ' Single quotes are doubled so the text cannot end the filter's string literal.
-                InventoryItemsBindingSource.Filter = "Barcode LIKE '%" & txtBarcode.Text.Replace("'", "''") & "%'"
+                ' Single quotes are doubled so the text cannot end the filter's string literal, and
+                ' [, * and % are bracketed so that they match themselves.
+                InventoryItemsBindingSource.Filter = "Barcode LIKE '%" & txtBarcode.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%'"
                 Filtered = True
             End If
         Catch ex As Exception

@@ -120,8 +120,8 @@ Public Class frmRemoveQty
             End If
         Else
             ' Single quotes are doubled so the barcode text cannot end the filter's string
-            ' literal.
-            frmItemsSet.InventoryItemsBindingSource.Filter = "Barcode LIKE '%" & frmItemsSet.txtBarcode.Text.Replace("'", "''") & "%'"
+            ' literal, and [, * and % are bracketed so that they match themselves.
+            frmItemsSet.InventoryItemsBindingSource.Filter = "Barcode LIKE '%" & frmItemsSet.txtBarcode.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%'"
         End If
 
         ' Reselecting the row is best effort, and any error here is ignored.

@@ -33,6 +33,19 @@ Public Class frmSplash
         lblVersion.Text = $"Version {My.Application.Info.Version}"
         lblCopyright.Text = My.Application.Info.Copyright
 
+        If UpgradedSettings = False Then
+            Try
+                ' Copies user settings from the previous installed version, before ImagePath is
+                ' set below, since the upgrade reloads the settings. The flags in Finally are set
+                ' even if this throws, so the upgrade is attempted only once.
+                My.Settings.Upgrade()
+            Catch ex As Exception
+                'Settings could not be upgraded
+            Finally
+                My.Settings.AllowDeleteHistoryOption = True
+                My.Settings.SettingsUpgraded = True 'This will prevent future upgrades from happening.
+            End Try
+        End If
         'Check to see if a useful folder structure exists in place. If not create it.
         frmMain.CurrentFolder = Application.StartupPath
         ' The image folder and database paths use the current working directory, while
@@ -67,18 +80,6 @@ Public Class frmSplash
                     MsgBox(ex.Message)
                 End Try
             End If
-        End If
-        If UpgradedSettings = False Then
-            Try
-                ' Copies user settings from the previous installed version. The flags in Finally
-                ' are set even if this throws, so the upgrade is attempted only once.
-                My.Settings.Upgrade()
-            Catch ex As Exception
-                'Settings could not be upgraded
-            Finally
-                My.Settings.AllowDeleteHistoryOption = True
-                My.Settings.SettingsUpgraded = True 'This will prevent future upgrades from happening.
-            End Try
         End If
         ' AllowDeleteHistoryOption is forced True on the upgrade run, so AllowDeleteHistory is
         ' cleared only on later launches where the stored option is False.

@@ -266,9 +266,10 @@ Public Class frmTypesSet
                     iTmpWidth = CInt(Math.Floor(CDbl(CDbl(PrintColumn.Width) / CDbl(iTotalWidth) * CDbl(iTotalWidth) _
                                                         * (CDbl(e.MarginBounds.Width) / CDbl(iTotalWidth)))))
                     ' Each column writes over this value, so the header height kept is the one
-                    ' measured for the last column, plus 11 for padding.
+                    ' measured for the last column, plus 11 for padding. The columns have no
+                    ' style of their own, and Mono's column InheritedStyle has no font.
                     iHeaderHeight = CInt(e.Graphics.MeasureString(PrintColumn.HeaderText,
-                                                          PrintColumn.InheritedStyle.Font,
+                                                          DataGridView1.DefaultCellStyle.Font,
                                                           iTmpWidth).Height) + 11
                     ' Save left position and width of the columns 
                     arrColumnLefts.Add(iLeftMargin)
@@ -309,7 +310,7 @@ Public Class frmTypesSet
                         For Each PrintColumn As DataGridViewColumn In DataGridView1.Columns
                             e.Graphics.FillRectangle(New SolidBrush(Drawing.Color.LightGray), New Rectangle(arrColumnLefts(i), iTopMargin, CInt(arrColumnWidths(i)), iHeaderHeight))
                             e.Graphics.DrawRectangle(Pens.Black, New Rectangle(arrColumnLefts(i), iTopMargin, CInt(arrColumnWidths(i)), iHeaderHeight))
-                            e.Graphics.DrawString(PrintColumn.HeaderText, PrintColumn.InheritedStyle.Font, New SolidBrush(PrintColumn.InheritedStyle.ForeColor), New RectangleF(CInt(arrColumnLefts(i)), iTopMargin, CType(arrColumnWidths(i), Int32), iHeaderHeight), strFormat)
+                            e.Graphics.DrawString(PrintColumn.HeaderText, DataGridView1.DefaultCellStyle.Font, New SolidBrush(DataGridView1.DefaultCellStyle.ForeColor), New RectangleF(CInt(arrColumnLefts(i)), iTopMargin, CType(arrColumnWidths(i), Int32), iHeaderHeight), strFormat)
 
                             i += 1
                         Next

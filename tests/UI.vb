@@ -110,4 +110,26 @@ Friend Module UI
     Private Function BoxText(box As Form) As String
         Return CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
     End Function
+
+    Private ReadOnly shown As New Dictionary(Of Form, Date), active As New HashSet(Of Form)
+
+    ' A form that sets itself up in Activated is ready after that: Watch it before it opens, then
+    ' give Activated as the step's ready condition. Mono sometimes raises no Activated for a dialog
+    ' shown again (it still counts it as active), so after 2 s the event is raised as activation would.
+    Sub Watch(f As Form)
+        If shown.ContainsKey(f) Then Return
+        shown(f) = Date.Now
+        AddHandler f.Activated, Sub() active.Add(f)
+        AddHandler f.VisibleChanged, Sub()
+                                         shown(f) = Date.Now
+                                         If Not f.Visible Then active.Remove(f)
+                                     End Sub
+    End Sub
+
+    Function Activated(f As Form) As Boolean
+        If Not active.Contains(f) AndAlso Date.Now > shown(f).AddSeconds(2) Then
+            GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
+        End If
+        Return active.Contains(f)
+    End Function
 End Module
