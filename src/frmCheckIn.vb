@@ -125,7 +125,7 @@ Public Class frmCheckIn
             Dim bmpTemp As Bitmap = Nothing
             ' The file-loaded bitmap is copied, then disposed, so the lock Image.FromFile keeps on
             ' the thumbnail file is released while the copy stays on screen.
-            Using bmpTempTT As Bitmap = DirectCast(System.Drawing.Image.FromFile(frmMain.CurrentFolder & "\data\images\thumbs\th_" & ItemID & ".jpg"), Bitmap)
+            Using bmpTempTT As Bitmap = DirectCast(System.Drawing.Image.FromFile((frmMain.CurrentFolder & "\data\images\thumbs\th_" & ItemID & ".jpg").Replace("\"c, IO.Path.DirectorySeparatorChar)), Bitmap)
                 bmpTemp = New Bitmap(bmpTempTT)
             End Using
             PictureBox1.Image = bmpTemp
@@ -169,6 +169,12 @@ Public Class frmCheckIn
             Dim iArray() As DataRow = DataSet1.CheckOutReportsInfo.Select("Barcode LIKE '" & EscapeLikeValue(txtBarcode.Text) & "'" & " AND PermanentCheckOut = FALSE" & " AND CheckedInDate IS NULL")
             If iArray.Length > 0 Then
                 Dim iLowerBoundary As Integer = iArray.GetLowerBound(0)
+                ' The type is set first, because changing it refilters the list, which would
+                ' replace the barcode filter below. FromBarcode stays True while both combos are
+                ' set, so FilterByCBOTypes still applies the type filter but skips loading the
+                ' type's first row, which would replace the scanned row's fields.
+                FromBarcode = True
+                cboTypes.SelectedValue = iArray(iLowerBoundary).Item(11)
                 If iArray.Length > 1 Then
                     ' With several matches the dropdown is narrowed to those rows. The type and
                     ' name filters are hidden until btnClearBarcodeFilter restores them.
@@ -212,11 +218,6 @@ Public Class frmCheckIn
                 Else
                     txtSerialNumber.Text = ""
                 End If
-                ' FromBarcode stays True while both combos are set, so FilterByCBOTypes still
-                ' applies the type filter but skips loading the type's first row, which would
-                ' replace the scanned row's fields.
-                FromBarcode = True
-                cboTypes.SelectedValue = InventoryTypeID
                 ' Changing the selection raises SelectedIndexChanged, which reloads the same
                 ' fields through sFillItemInfo.
                 cboCheckedOut.SelectedValue = CheckedOutID
@@ -531,6 +532,13 @@ Public Class frmCheckIn
         btnClearBarcodeFilter.Visible = False
         btnClearBarcodeFilter.Enabled = False
         FilterByCBOTypes()
+    End Sub
+
+    ' Mono's ComboBox drops its selection when its list is reset (a fill or a new filter) unless
+    ' one row is left; it is put back on the list's current row, as .NET does.
+    Private Sub BindingSource_ListChanged(sender As Object, e As System.ComponentModel.ListChangedEventArgs) Handles InventoryTypesBindingSource.ListChanged, CheckOutReportsInfoBindingSource.ListChanged
+        Dim cbo As ComboBox = If(sender Is InventoryTypesBindingSource, cboTypes, cboCheckedOut)
+        If e.ListChangedType = System.ComponentModel.ListChangedType.Reset AndAlso cbo.SelectedIndex <> DirectCast(sender, BindingSource).Position Then cbo.SelectedIndex = DirectCast(sender, BindingSource).Position
     End Sub
 
     Private Sub txtQtyIn_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtQtyIn.KeyPress

@@ -117,7 +117,7 @@ Public Class frmCheckOut
             Dim b As Bitmap = Nothing
             ' Image.FromFile keeps the file locked until disposed, so the bitmap is copied and the
             ' original is released at once.
-            Using bmp As Bitmap = Image.FromFile(frmMain.CurrentFolder & "\data\images\thumbs\th_" & id & ".jpg")
+            Using bmp As Bitmap = Image.FromFile((frmMain.CurrentFolder & "\data\images\thumbs\th_" & id & ".jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
                 b = New Bitmap(bmp)
             End Using
             PictureBox1.Image = b
@@ -164,6 +164,14 @@ Public Class frmCheckOut
             dr = Me.DataSet1.InventoryItems.Select("Barcode LIKE '" & EscapeLikeValue(txtBarcode.Text) & "' AND CheckedOut = FALSE")
             If (dr.GetUpperBound(0) > -1) Then
 
+                ' Only the first matching row fills the fields. Column 13 (serial number) may be
+                ' DBNull.
+                Dim LB As Integer = dr.GetLowerBound(0)
+
+                ' The type is set first because changing the type refilters the item list, which
+                ' would replace the barcode filter below.
+                cboTypes.SelectedValue = dr(LB)(1)
+
                 ' With several matches, the item list is limited to that barcode. The type and
                 ' name filters stay disabled until Clear Barcode Filter is used.
                 If dr.Length > 1 Then
@@ -185,13 +193,6 @@ Public Class frmCheckOut
 
                 End If
 
-                ' Only the first matching row fills the fields. Column 13 (serial number) may be
-                ' DBNull.
-                Dim LB As Integer = dr.GetLowerBound(0)
-
-                ' The type is set before the item because changing the type refilters the item
-                ' list.
-                cboTypes.SelectedValue = dr(LB)(1)
                 cboItems.SelectedValue = dr(LB)(0)
                 txtDesc.Text = dr(LB)(3)
                 txtQtyAvail.Text = dr(LB)(11)
@@ -581,6 +582,13 @@ Public Class frmCheckOut
         btnClearBarcodeFilter.Enabled = False
 
         FilterByCBOTypes()
+    End Sub
+
+    ' Mono's ComboBox drops its selection when its list is reset (a fill or a new filter) unless
+    ' one row is left; it is put back on the list's current row, as .NET does.
+    Private Sub BindingSource_ListChanged(sender As Object, e As System.ComponentModel.ListChangedEventArgs) Handles InventoryTypesBindingSource.ListChanged, InventoryItemsBindingSource.ListChanged
+        Dim cbo As ComboBox = If(sender Is InventoryTypesBindingSource, cboTypes, cboItems)
+        If e.ListChangedType = System.ComponentModel.ListChangedType.Reset AndAlso cbo.SelectedIndex <> DirectCast(sender, BindingSource).Position Then cbo.SelectedIndex = DirectCast(sender, BindingSource).Position
     End Sub
 
     Private Sub txtQtyOut_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtQtyOut.KeyPress
