@@ -3,13 +3,14 @@ Imports System.Threading
 Imports InventoryManager.My
 
 ' Back up on close: a registered copy with BackupDBOnClose starts BackupFile.exe through Shell
-' when its main window closes, which zips the database (and the pictures) into BackupFolder.
+' when its main window closes, which zips the database (and the pictures and thumbnails) into
+' BackupFolder.
 Public Class BackupTests
     <Fact>
     Public Sub ClosingARegisteredCopyZipsTheDatabaseAndPictures()
         UI.Run(Sub()
                    Dim folder = Path.Combine(Path.GetTempPath(), "BackupTest")
-                   Dim picture As String = Nothing
+                   Dim picture As String = Nothing, thumb As String = Nothing
                    Dim saved = {MySettings.Default.BackupFolder, MySettings.Default.BackupImages}
                    Directory.CreateDirectory(folder)
                    Try
@@ -23,12 +24,16 @@ Public Class BackupTests
                        Program.Start()
                        picture = Path.Combine(Forms.frmMain.CurrentFolder, "data", "images", "BackupTest.jpg")
                        File.WriteAllText(picture, "picture")
+                       thumb = Path.Combine(Path.GetDirectoryName(picture), "thumbs", "th_BackupTest.jpg")
+                       Directory.CreateDirectory(Path.GetDirectoryName(thumb))
+                       File.WriteAllText(thumb, "thumbnail")
                        MySettings.Default.BackupDBOnClose = True
                        Forms.frmMain.Registered = True
                        UI.Drive(Sub() Forms.frmMain.Close())
                        Dim names = ZipEntries(folder)
                        Assert.Contains("InvManDB1.mdf", names)
                        Assert.Contains("images/BackupTest.jpg", names)
+                       Assert.Contains("images/thumbs/th_BackupTest.jpg", names)
                        ' The unregistered close made none.
                        Assert.Single(Directory.GetFiles(folder))
                    Finally
@@ -38,6 +43,7 @@ Public Class BackupTests
                        MySettings.Default.BackupFolder = CStr(saved(0))
                        MySettings.Default.BackupImages = CBool(saved(1))
                        If picture IsNot Nothing Then File.Delete(picture)
+                       If thumb IsNot Nothing Then File.Delete(thumb)
                        Directory.Delete(folder, True)
                    End Try
                End Sub)

@@ -1,16 +1,16 @@
 ' Stand-in for the maker's BackupFile.exe, which frmMain.sBackupDB starts through Shell when the
 ' main window closes. It takes the command line that sBackupDB builds:
-'   BackupFile.exe /orig1:"<mdf>" /orig2:"<ldf>" [/folder1:"<images>" /folder1folder:"images"] /zip:"<zip>
-' and writes <zip> with the two files that exist at its root and the files of /folder1 under the
-' name given by /folder1folder. Paths keep the backslashes sBackupDB puts in; under Mono,
-' MONO_IOMAP=all maps them.
+'   BackupFile.exe /orig1:"<mdf>" /orig2:"<ldf>" [/folder1:"<images>" /folder1folder:"images"] /zip:"<zip>"
+' and writes <zip> with the two files that exist at its root and the folder /folder1, its
+' subfolders included, under the name given by /folder1folder. Paths keep the backslashes
+' sBackupDB puts in; under Mono, MONO_IOMAP=all maps them.
 Imports System.IO
 Imports System.IO.Compression
 
 Module BackupFile
 
     Sub Main(args As String())
-        ' Each argument arrives as /name:value; the quotes are taken off, also a lone one (/zip).
+        ' Each argument arrives as /name:value; the quotes are taken off.
         Dim values As New Dictionary(Of String, String)
         For Each arg As String In args
             Dim colon As Integer = arg.IndexOf(":")
@@ -26,8 +26,8 @@ Module BackupFile
                 End If
             Next
             If values.ContainsKey("folder1") AndAlso Directory.Exists(values("folder1")) Then
-                For Each picture As String In Directory.GetFiles(values("folder1"))
-                    zip.CreateEntryFromFile(picture, values("folder1folder") & "/" & Path.GetFileName(picture))
+                For Each picture As String In Directory.GetFiles(values("folder1"), "*", SearchOption.AllDirectories)
+                    zip.CreateEntryFromFile(picture, values("folder1folder") & "/" & picture.Substring(values("folder1").Length + 1).Replace("\", "/"))
                 Next
             End If
         End Using

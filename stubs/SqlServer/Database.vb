@@ -131,7 +131,7 @@ Public Class Database
             Exec($"INSERT INTO [{table}__new] ({String.Join(", ", copied.Select(Function(c) "[" & c.Name & "]"))}) SELECT {String.Join(", ", copied.Select(Function(c) "[" & c.Source & "]"))} FROM [{table}]")
             Exec($"DROP TABLE [{table}]")
             Exec($"ALTER TABLE [{table}__new] RENAME TO [{table}]")
-            If seq IsNot Nothing Then Exec($"DELETE FROM sqlite_sequence WHERE name = '{table}'; INSERT INTO sqlite_sequence (name, seq) VALUES ('{table}', {seq})")
+            If seq IsNot Nothing Then Exec("DELETE FROM sqlite_sequence WHERE name = @table; INSERT INTO sqlite_sequence (name, seq) VALUES (@table, @seq)", table, seq)
             Exec("COMMIT")
         Catch
             Exec("ROLLBACK")
@@ -298,10 +298,13 @@ Public Class Database
         Return New SqlServerException(50000, ex.Message)
     End Function
 
-    Private Sub Exec(sql As String)
+    ''' <summary>Runs statements whose parameters are @table and @seq, where they are given.</summary>
+    Private Sub Exec(sql As String, Optional table As String = Nothing, Optional seq As Object = Nothing)
         Try
             Using cmd = Conn.CreateCommand()
                 cmd.CommandText = sql
+                If table IsNot Nothing Then cmd.Parameters.AddWithValue("@table", table)
+                If seq IsNot Nothing Then cmd.Parameters.AddWithValue("@seq", seq)
                 cmd.ExecuteNonQuery()
             End Using
         Catch ex As SqliteException
