@@ -55,6 +55,12 @@ Public Class frmMain
         If My.Settings.BackupDBOnClose = True And Registered = True Then
             sBackupDB()
         End If
+        ' The program ends here: the forms that My.Forms kept are disposed while their owners
+        ' still stand, not left to the finalizer (which crashes under Mono).
+        For Each field As Reflection.FieldInfo In My.Forms.GetType().GetFields()
+            Dim kept As Form = TryCast(field.GetValue(My.Forms), Form)
+            If kept IsNot Nothing AndAlso kept IsNot Me Then kept.Dispose()
+        Next
     End Sub
 
     ''' <summary>

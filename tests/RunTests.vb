@@ -6,12 +6,13 @@ Imports InventoryManager.My
 Module RunTests
     Function Main(args As String()) As Integer
         Dim result = CInt(Reflection.Assembly.LoadFrom("xunit.console.exe").EntryPoint.Invoke(Nothing, New Object() {args}))
-        ' Mono crashes when it finalizes a dialog that was shown with an owner and never
-        ' disposed, so the program's forms are disposed before the process ends.
+        ' The program ends as its user ends it, its main window closed (File > Exit > Yes); Mono
+        ' crashes at process end if the program left a dialog shown with an owner undisposed.
         UI.Run(Sub()
-                   For Each field In Forms.GetType().GetFields()
-                       TryCast(field.GetValue(Forms), Form)?.Dispose()
-                   Next
+                   If Application.OpenForms.OfType(Of frmMain)().Any() Then
+                       MySettings.Default.SuppressExitMessage = False
+                       UI.Drive(Sub() Forms.frmMain.ExitToolStripMenuItem.PerformClick(), UI.Box(DialogResult.Yes))
+                   End If
                End Sub)
         Return result
     End Function
