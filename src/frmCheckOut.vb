@@ -22,6 +22,9 @@ Public Class frmCheckOut
         Try
             txtFilter.Text = ""
             txtChkOutNotes.Text = ""
+            ' A filter kept from an earlier opening may not fit the new rows (with no types it
+            ' compares InvType with ''); FilterByCBOTypes sets it again below.
+            InventoryItemsBindingSource.RemoveFilter()
             ' The items table must be filled before FilterByCBOTypes runs, because that method
             ' queries it.
             Me.CheckOutInfoTableAdapter.Fill(Me.DataSet1.CheckOutInfo)

@@ -191,6 +191,33 @@ Public Class CheckOutTests
                End Sub)
     End Sub
 
+    ' Opened first on an empty database, then reopened after a type and an item were added: the
+    ' kept form lists them, and the item is checked out by barcode.
+    <Fact>
+    Public Sub ReopenedAfterTheFirstTypeAndItemWereAdded()
+        UI.Run(Sub()
+                   Program.Start()
+                   ' A new form, as at the first opening in a new process.
+                   Forms.frmCheckOut = Nothing
+                   UI.Watch(Forms.frmCheckOut)
+                   Db.Reset()
+                   Defaults()
+                   UI.Drive(Sub() Forms.frmMain.btnCheckItemOut.PerformClick(),
+                            UI.Step(Of frmCheckOut)(Sub(f) f.Close(), AddressOf UI.Activated))
+                   Dim beamer = Db.AddItem(Db.AddType("Beamer"), "Beamer 1", 1, "BEA001")
+                   UI.Drive(Sub() Forms.frmMain.btnCheckItemOut.PerformClick(),
+                            UI.Step(Of frmCheckOut)(Sub(f)
+                                                        Assert.Equal("Beamer 1", Names(f))
+                                                        f.cbxQuickCheckIn.Checked = False
+                                                        f.txtBarcode.Text = "BEA001"
+                                                        f.btnGo.PerformClick()
+                                                        f.txtCheckOutTo.Text = "Ann"
+                                                        f.btnCheckOut.PerformClick()
+                                                    End Sub, AddressOf UI.Activated))
+                   Assert.Equal("0/True", Stock(beamer))
+               End Sub)
+    End Sub
+
     ' Several available items with the scanned barcode: the alert (until answered No), the item
     ' list limited to them whatever type was shown, and Clear Barcode Filter back to the type.
     <Fact>
