@@ -335,7 +335,7 @@ Public Class Cryptography
         Try
             Dim bytValueToHash As Byte() = objTextConverter.GetBytes(input)
 
-            Dim objHash As New SHA1CryptoServiceProvider()
+            Dim objHash As New SHA256Managed()
 
             bytHashValue = objHash.ComputeHash(bytValueToHash)
 

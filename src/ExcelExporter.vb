@@ -5,7 +5,8 @@ Imports Microsoft
 Class ExcelExporter
     ''' <summary>
     ''' Builds a worksheet from the grid's visible columns, saves it to Path and offers to open it.
-    ''' Errors are shown in a message box instead of being thrown to the caller.
+    ''' Errors are shown in a message box instead of being thrown to the caller. Returns True once
+    ''' the file is saved.
     ''' </summary>
     Friend Function Export(ByRef dgv As DataGridView, Path As String, AddAsterisks As Boolean) As Boolean
         Try
@@ -63,6 +64,7 @@ Class ExcelExporter
             Worksheet.PrintOptions.TopMargin = 0.25
 
             Workbook.Save(Path)
+            Export = True
 
             Dim result As Integer = MsgBox("File Saved Successfully" & vbNewLine & vbNewLine & "Would you like to open the file?", MsgBoxStyle.Information + vbYesNo, "Excel File Saved")
             If result = vbYes Then
@@ -148,6 +150,8 @@ Class ExcelExporter
             Next
 
             For Each r As DataGridViewRow In dtg.Rows
+                ' The empty row for adding rows holds no data.
+                If r.IsNewRow Then Continue For
 
                 Dim dr As DataRow = dt.NewRow()
 

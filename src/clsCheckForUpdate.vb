@@ -30,7 +30,7 @@ Class clsCheckForUpdate
             W.Close()
             flstr.Close()
             Dim versiondocument As New StreamReader("version.txt")
-            LatestVersion = versiondocument.ReadToEnd
+            LatestVersion = versiondocument.ReadToEnd.Trim
             versiondocument.Close()
             IO.File.Delete("version.txt")
 
@@ -50,10 +50,16 @@ Class clsCheckForUpdate
             While avArr(3).Length < pvArr(3).Length
                 avArr(3) = "0" & avArr(3)
             End While
+            For i As Integer = 0 To 3
+                While pvArr(i).Length < avArr(i).Length
+                    pvArr(i) = "0" & pvArr(i)
+                End While
+            Next
 
             Dim avNum As String = avArr(0) & "." & avArr(1) & "." & avArr(2) & "." & avArr(3)
+            Dim pvNum As String = pvArr(0) & "." & pvArr(1) & "." & pvArr(2) & "." & pvArr(3)
 
-            If LatestVersion > avNum Then
+            If pvNum > avNum Then
                 Downuri = "https://downloads.example/projects/app/files/latest/download"
                 UpdateAvail = True
                 frmUpdateAvailable.ShowDialog()

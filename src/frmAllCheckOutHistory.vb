@@ -804,6 +804,9 @@ Public Class frmAllCheckOutHistory
             Filter = Filter + "InvType = '" & cboTypes.SelectedValue & "'"
         End If
 
+        ' Braces typed into the filters are doubled, so that String.Format below keeps them as text.
+        Filter = Filter.Replace("{", "{{").Replace("}", "}}")
+
         ' Quite a bit of logic going on here regarding date filtering...
         Dim FilterByCheckedOutDates = String.Empty
         If cbxOut.Checked = True Then
@@ -835,17 +838,18 @@ Public Class frmAllCheckOutHistory
         End If
 
         ' BindingSource Filter property allows for some dynamic filtering - guess it does give some sort of control, doesn't it?
+        ' The invariant culture keeps the slashes of the date literals, which the filter reads that way.
         ' We replace any potentially passed field array list with the current date field checks, which may be zero
         If FilterByCheckedOutDates <> "" Then
             If FilterByCheckedInDates <> "" Then
                 ' Each upper bound is the day after the second picker at midnight, so records
                 ' stamped any time on the chosen end day still match.
-                CheckOutReportsInfoBindingSource.Filter = String.Format(FilterByCheckedInDates, DateTimePicker1.Value.Date, DateTimePicker2.Value.Date.Date.AddDays(1), DateTimePicker3.Value.Date, DateTimePicker4.Value.Date.Date.AddDays(1))
+                CheckOutReportsInfoBindingSource.Filter = String.Format(Globalization.CultureInfo.InvariantCulture, FilterByCheckedInDates, DateTimePicker1.Value.Date, DateTimePicker2.Value.Date.Date.AddDays(1), DateTimePicker3.Value.Date, DateTimePicker4.Value.Date.Date.AddDays(1))
             Else
-                CheckOutReportsInfoBindingSource.Filter = String.Format(FilterByCheckedOutDates, DateTimePicker1.Value.Date, DateTimePicker2.Value.Date.Date.AddDays(1))
+                CheckOutReportsInfoBindingSource.Filter = String.Format(Globalization.CultureInfo.InvariantCulture, FilterByCheckedOutDates, DateTimePicker1.Value.Date, DateTimePicker2.Value.Date.Date.AddDays(1))
             End If
         ElseIf FilterByCheckedInDates <> "" Then
-            CheckOutReportsInfoBindingSource.Filter = String.Format(FilterByCheckedInDates, DateTimePicker3.Value.Date, DateTimePicker4.Value.Date.Date.AddDays(1))
+            CheckOutReportsInfoBindingSource.Filter = String.Format(Globalization.CultureInfo.InvariantCulture, FilterByCheckedInDates, DateTimePicker3.Value.Date, DateTimePicker4.Value.Date.Date.AddDays(1))
         Else
             CheckOutReportsInfoBindingSource.Filter = String.Format(Filter)
         End If

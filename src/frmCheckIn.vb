@@ -128,6 +128,7 @@ Public Class frmCheckIn
             Using bmpTempTT As Bitmap = DirectCast(System.Drawing.Image.FromFile((frmMain.CurrentFolder & "\data\images\thumbs\th_" & ItemID & ".jpg").Replace("\"c, IO.Path.DirectorySeparatorChar)), Bitmap)
                 bmpTemp = New Bitmap(bmpTempTT)
             End Using
+            PictureBox1.Image?.Dispose()
             PictureBox1.Image = bmpTemp
         Else
             PictureBox1.Visible = False
@@ -178,7 +179,7 @@ Public Class frmCheckIn
                 If iArray.Length > 1 Then
                     ' With several matches the dropdown is narrowed to those rows. The type and
                     ' name filters are hidden until btnClearBarcodeFilter restores them.
-                    CheckOutReportsInfoBindingSource.Filter = String.Format("Barcode LIKE '" & EscapeLikeValue(txtBarcode.Text) & "'" & " AND CheckedInDate IS NULL AND PermanentCheckOut = FALSE")
+                    CheckOutReportsInfoBindingSource.Filter = "Barcode LIKE '" & EscapeLikeValue(txtBarcode.Text) & "'" & " AND CheckedInDate IS NULL AND PermanentCheckOut = FALSE"
                     If frmMain.ShowMultiBarcodeFoundAlert = True Then
                         ' Answering No clears frmMain.ShowMultiBarcodeFoundAlert, so later
                         ' multi-match scans skip this prompt.
@@ -330,7 +331,7 @@ Public Class frmCheckIn
                 Exit Sub
             End If
         End If
-        Call sAddCheckInDate()
+        If Not sAddCheckInDate() Then Exit Sub
         ' ** sAddCheckInDate() deletes the item from the filter list (since it is no longer able to be checked out)
         If cbxQuickCheckIn.Checked = True Then
             MsgBox("Item Checked In.", , "Item Checked In")
@@ -354,9 +355,10 @@ Public Class frmCheckIn
     ''' <summary>
     ''' Records a full or partial return. Example: with 5 out, entering 2 writes a remaining
     ''' quantity of 3 and a note starting "2 checked in on", and leaves the loan open. Entering 5
-    ''' sets the check-in date and notes instead.
+    ''' sets the check-in date and notes instead. False when the update failed and its error was
+    ''' shown.
     ''' </summary>
-    Private Sub sAddCheckInDate()
+    Private Function sAddCheckInDate() As Boolean
         Try
             Dim CheckInQty As Integer
             If My.Settings.QuantityEnabled = True Then
@@ -380,10 +382,11 @@ Public Class frmCheckIn
 
             InventoryItemsTableAdapter.UpdateQtyByID((InventoryItemsTableAdapter.SumQtyByID(InventoryItemID) + CheckInQty), InventoryItemID)
             InventoryItemsTableAdapter.UpdateCheckedOutStatus(False, InventoryItemID)
+            sAddCheckInDate = True
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
-    End Sub
+    End Function
 
     Private Sub cboItems_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboCheckedOut.SelectedIndexChanged
         Call sFillItemInfo()
@@ -467,11 +470,11 @@ Public Class frmCheckIn
     ''' </summary>
     Private Sub sItemFilter()
         If radFilterContains.Checked = True Then
-            CheckOutReportsInfoBindingSource.Filter = String.Format("ChkOutInvTypeName = '" & cboTypes.Text.Replace("'", "''") & "'" & " AND CheckedInDate IS NULL AND PermanentCheckOut = FALSE" &
-                                                                    " AND ChkOutInvItemName LIKE '%" & EscapeLikeValue(txtFilter.Text) & "%'")
+            CheckOutReportsInfoBindingSource.Filter = "ChkOutInvTypeName = '" & cboTypes.Text.Replace("'", "''") & "'" & " AND CheckedInDate IS NULL AND PermanentCheckOut = FALSE" &
+                                                                    " AND ChkOutInvItemName LIKE '%" & EscapeLikeValue(txtFilter.Text) & "%'"
         ElseIf radFilterBegins.Checked = True Then
-            CheckOutReportsInfoBindingSource.Filter = String.Format("ChkOutInvTypeName = '" & cboTypes.Text.Replace("'", "''") & "'" & " AND CheckedInDate IS NULL AND PermanentCheckOut = FALSE" &
-                                                                " AND ChkOutInvItemName LIKE '" & EscapeLikeValue(txtFilter.Text) & "%'")
+            CheckOutReportsInfoBindingSource.Filter = "ChkOutInvTypeName = '" & cboTypes.Text.Replace("'", "''") & "'" & " AND CheckedInDate IS NULL AND PermanentCheckOut = FALSE" &
+                                                                " AND ChkOutInvItemName LIKE '" & EscapeLikeValue(txtFilter.Text) & "%'"
         End If
         ' An alignment of 0 adds no padding or grouping, so 4000 shows as "4000".
         lblFilterCount.Text = String.Format("{0,0}", CheckOutReportsInfoBindingSource.Count)
@@ -489,8 +492,8 @@ Public Class frmCheckIn
     End Sub
     Private Sub radFilterContains_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles radFilterContains.CheckedChanged
         If radFilterContains.Checked = True Then
-            CheckOutReportsInfoBindingSource.Filter = String.Format("ChkOutInvTypeName = '" & cboTypes.Text.Replace("'", "''") & "'" & " AND CheckedInDate IS NULL AND PermanentCheckOut = FALSE" & _
-                                                                " AND ChkOutInvItemName LIKE '%" & EscapeLikeValue(txtFilter.Text) & "%'")
+            CheckOutReportsInfoBindingSource.Filter = "ChkOutInvTypeName = '" & cboTypes.Text.Replace("'", "''") & "'" & " AND CheckedInDate IS NULL AND PermanentCheckOut = FALSE" & _
+                                                                " AND ChkOutInvItemName LIKE '%" & EscapeLikeValue(txtFilter.Text) & "%'"
             ' ** REF FOR THIS + NOTES: http://www.vbforums.com/showthread.php?568411-Handling-single-quotes-in-a-LIKE-filter-on-a-bindingsource
             lblFilterCount.Text = CheckOutReportsInfoBindingSource.Count
             Call sFillImageBox(cboCheckedOut.SelectedValue)
@@ -504,8 +507,8 @@ Public Class frmCheckIn
 
     Private Sub radFilterBegins_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles radFilterBegins.CheckedChanged
         If radFilterBegins.Checked = True Then
-            CheckOutReportsInfoBindingSource.Filter = String.Format("ChkOutInvTypeName = '" & cboTypes.Text.Replace("'", "''") & "'" & " AND CheckedInDate IS NULL AND PermanentCheckOut = FALSE" & _
-                                                                " AND ChkOutInvItemName LIKE '" & EscapeLikeValue(txtFilter.Text) & "%'")
+            CheckOutReportsInfoBindingSource.Filter = "ChkOutInvTypeName = '" & cboTypes.Text.Replace("'", "''") & "'" & " AND CheckedInDate IS NULL AND PermanentCheckOut = FALSE" & _
+                                                                " AND ChkOutInvItemName LIKE '" & EscapeLikeValue(txtFilter.Text) & "%'"
             ' ** REF FOR THIS + NOTES: http://www.vbforums.com/showthread.php?568411-Handling-single-quotes-in-a-LIKE-filter-on-a-bindingsource
             lblFilterCount.Text = CheckOutReportsInfoBindingSource.Count
             Call sFillImageBox(cboCheckedOut.SelectedValue)

@@ -123,6 +123,7 @@ Public Class frmCheckOut
             Using bmp As Bitmap = Image.FromFile((frmMain.CurrentFolder & "\data\images\thumbs\th_" & id & ".jpg").Replace("\"c, IO.Path.DirectorySeparatorChar))
                 b = New Bitmap(bmp)
             End Using
+            PictureBox1.Image?.Dispose()
             PictureBox1.Image = b
 
 
@@ -319,7 +320,7 @@ Public Class frmCheckOut
             Exit Sub
         End If
 
-        sAddCheckOutItem()
+        If Not sAddCheckOutItem() Then Exit Sub
 
         ' Quick check-out keeps the form open and reloads both tables. The item now out of stock
         ' then drops from the filtered list, and the barcode box is ready for the next scan.
@@ -348,7 +349,10 @@ Public Class frmCheckOut
     End Sub
 
 
-    Private Sub sAddCheckOutItem()
+    ''' <summary>
+    ''' False when the check-out could not be recorded; the error has then been shown.
+    ''' </summary>
+    Private Function sAddCheckOutItem() As Boolean
         Try
 
 
@@ -377,11 +381,11 @@ Public Class frmCheckOut
                 Me.InventoryItemsTableAdapter.UpdateCheckedOutStatus(True, ItemID)
 
             End If
-
+            sAddCheckOutItem = True
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
-    End Sub
+    End Function
 
 
     Private Sub cboItems_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboItems.SelectedIndexChanged

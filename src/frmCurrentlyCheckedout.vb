@@ -629,6 +629,8 @@ Public Class frmCurrentlyCheckedout
             ' quoted string against the InvType column.
             filterText = filterText & "InvType = '" & cboTypes.SelectedValue & "'"
         End If
+        ' Braces typed into the filters are doubled, so that String.Format below keeps them as text.
+        filterText = filterText.Replace("{", "{{").Replace("}", "}}")
         If cbxOut.Checked = True Then
             ' The date clause is placed in front of the other clauses, so " AND " is prefixed to
             ' what is already built.
@@ -639,7 +641,8 @@ Public Class frmCurrentlyCheckedout
             filterText = "(CheckedOutDate >= #{0:M/dd/yyyy}# AND CheckedOutDate <= #{1:M/dd/yyyy}#)" & filterText
         End If
 
-        Me.CheckOutReportsInfoBindingSource.Filter = String.Format(filterText, DateTimePicker1.Value.Date, DateTimePicker2.Value.Date.AddDays(1)) 'filter if user types letters
+        ' The invariant culture keeps the slashes of the date literals, which the filter reads that way.
+        Me.CheckOutReportsInfoBindingSource.Filter = String.Format(Globalization.CultureInfo.InvariantCulture, filterText, DateTimePicker1.Value.Date, DateTimePicker2.Value.Date.AddDays(1)) 'filter if user types letters
 
     End Sub
 

@@ -34,6 +34,7 @@ Public Class frmImage
                 Me.Width = bmpImage.Width + 20
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             frmCheckIn.FromCheckIn = False
             frmItemsEdit.FromItemsEdit = False
@@ -42,6 +43,7 @@ Public Class frmImage
     End Sub
 
     Private Sub Me_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        PictureBox1.Image?.Dispose()
         PictureBox1.Image = Nothing
     End Sub
 End Class

@@ -41,7 +41,7 @@ Public Class frmItemsAdd
             ' Both flags come from the check routines. If a check's query throws, its Catch leaves
             ' the flag at its previous value.
             If BarcodeUsed = False AndAlso SerialNumberUsed = False Then   'barcode and serial number both unique
-                sSaveItem()
+                If Not sSaveItem() Then Exit Sub
                 ' Must follow sSaveItem: the image files are named after InsertedID, which
                 ' sSaveItem sets from the insert.
                 sSaveImage()
@@ -73,7 +73,7 @@ Public Class frmItemsAdd
                 sCheckForSerialNumber()
             End If
             If BarcodeUsed = False AndAlso SerialNumberUsed = False Then   'barcode and serial number both unique
-                sSaveItem()
+                If Not sSaveItem() Then Exit Sub
                 sSaveImage()
 
                 ' Type and quantity are left as they were for the next item.
@@ -154,7 +154,7 @@ Public Class frmItemsAdd
             End If
 
             If BarcodeUsed = False AndAlso SerialNumberUsed = False Then   'barcode and serial number both unique
-                sSaveItem()
+                If Not sSaveItem() Then Exit Sub
                 sSaveImage()
 
                 ' Fields keep their values. The barcode and serial are kept too, so with the
@@ -183,7 +183,11 @@ Public Class frmItemsAdd
         End If
     End Sub
 
-    Private Sub sSaveItem()
+    ''' <summary>
+    ''' True once the item is inserted. When the insert fails, the error is shown and False is
+    ''' returned, so that the callers save no image and keep the dialog open.
+    ''' </summary>
+    Private Function sSaveItem() As Boolean
 
         Dim ItemCost As Decimal
         Dim PermCheckout As Boolean
@@ -212,6 +216,7 @@ Public Class frmItemsAdd
 
             ' InsertedID keeps its previous value if this call throws.
             InsertedID = frmItemsSet.InventoryItemsTableAdapter.InsertReturnID(cboTypes.SelectedValue, txtName.Text, txtDescription.Text, txtBarcode.Text, False, ItemCost, PermCheckout, Qty, txtSerialNumber.Text, txtModelNumber.Text, txtLocation.Text)
+            sSaveItem = True
             ' Refills the parent form's table and reapplies its filter so its list shows the new
             ' row.
             Call frmItemsSet.InventoryItemsTableAdapter.Fill(frmItemsSet.DataSet1.InventoryItems)
@@ -221,7 +226,7 @@ Public Class frmItemsAdd
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
-    End Sub
+    End Function
 
     Private Sub sCheckForBarcode11()
         If txtBarcode.Text = "" Then
@@ -329,8 +334,11 @@ Public Class frmItemsAdd
                 If My.Settings.ForceUniqueBarcodes Then
                     sCheckForBarcode()
                 End If
-                If BarcodeUsed = False Then
-                    sSaveItem()
+                If My.Settings.ForceUniqueSerial Then
+                    sCheckForSerialNumber()
+                End If
+                If BarcodeUsed = False AndAlso SerialNumberUsed = False Then
+                    If Not sSaveItem() Then Exit Sub
                     sSaveImage()
                     frmItemsSet.Enabled = True
                     frmItemsSet.btnEditSelected.Enabled = True
@@ -338,7 +346,8 @@ Public Class frmItemsAdd
                     Me.Close()
                     SettingsSaved = True
                 Else
-                    MsgBox("Barcode already used." & vbNewLine & vbNewLine & "Please use a different barcode.", MsgBoxStyle.OkOnly, "Barcode already used.")
+                    If BarcodeUsed Then MsgBox("Barcode already used." & vbNewLine & vbNewLine & "Please use a different barcode.", MsgBoxStyle.OkOnly, "Barcode already used.")
+                    If SerialNumberUsed Then MsgBox("Serial Number already used." & vbNewLine & vbNewLine & "Please use a different Serial Number.", MsgBoxStyle.OkOnly, "Serial Number already used.")
                 End If
             ElseIf msg = DialogResult.No Then
                 frmItemsSet.Enabled = True
@@ -364,7 +373,7 @@ Public Class frmItemsAdd
         SettingsSaved = False
     End Sub
 
-    Private Sub txtDescription_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDescription.TextChanged
+    Private Sub txtDescription_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDescription.TextChanged, txtSerialNumber.TextChanged, txtModelNumber.TextChanged, txtLocation.TextChanged, txtItemCost.TextChanged, txtQty.TextChanged
         SettingsSaved = False
     End Sub
 
@@ -710,9 +719,9 @@ Public Class frmItemsAdd
     End Sub
 
     ''' <summary>
-    ''' Without a selection, only digits, backspace (8), '.' (46) and 127 pass. Once two digits
-    ''' follow the last '.', further keys typed right of it are rejected: "12.34" has length 5 &gt;
-    ''' 2 + 2.
+    ''' Without a selection, only digits, backspace (8), '.' (46) while there is none yet and 127
+    ''' pass. Once two digits follow the last '.', further keys typed right of it are rejected:
+    ''' "12.34" has length 5 &gt; 2 + 2.
     ''' </summary>
     Private Sub txtItemCost_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtItemCost.KeyPress
         Dim ch As Integer = Asc(e.KeyChar)
@@ -724,7 +733,7 @@ Public Class frmItemsAdd
             If ch < 48 OrElse ch > 57 Then
                 Select Case ch
                     Case 8, 46, 127
-
+                        If ch = 46 AndAlso iDecimalPos <> -1 Then e.Handled = True
                     Case Else
                         e.Handled = True
                 End Select

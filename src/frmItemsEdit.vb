@@ -330,6 +330,7 @@ Public Class frmItemsEdit
     End Sub
 
     Private Sub Me_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        PictureBox1.Image?.Dispose()
         PictureBox1.Image = Nothing
     End Sub
 
@@ -391,7 +392,7 @@ Public Class frmItemsEdit
         ' The item record is saved before the image files. Removing the image takes precedence
         ' over a chosen path; the remove box also disables the path controls.
         If Not BarcodeUsed AndAlso Not SerialNumberUsed Then
-            sSaveItem()
+            If Not sSaveItem() Then Exit Sub
 
             If cbxRemoveImage.Checked Then
                 sDeleteImage()
@@ -415,7 +416,11 @@ Public Class frmItemsEdit
 
     End Sub
 
-    Private Sub sSaveItem()
+    ''' <summary>
+    ''' True once the item is updated. When the update fails, the error is shown and False is
+    ''' returned, so that the form stays open with the edits.
+    ''' </summary>
+    Private Function sSaveItem() As Boolean
 
         ' Captured before the refill below changes the grid's current row.
         Dim origRow As Int32 = frmItemsSet.DataGridView1.CurrentRow.Index
@@ -484,6 +489,7 @@ Public Class frmItemsEdit
             ' Arguments must follow the parameter order of the table adapter's UpdateQuery. Cost
             ' is newCost, so the stored cost stays as it was when cost entry is disabled.
             frmItemsSet.InventoryItemsTableAdapter.UpdateQuery(cboTypes.SelectedValue, txtName.Text, txtDescription.Text, txtBarcode.Text, CheckedOut, newCost, cbxPermCheckOut.Checked, newQty, txtSerialNumber.Text, txtModelNumber.Text, txtLocation.Text, ItemID)
+            sSaveItem = True
             frmItemsSet.InventoryItemsTableAdapter.Fill(frmItemsSet.DataSet1.InventoryItems)
 
             If frmItemsSet.Filtered Then
@@ -491,8 +497,8 @@ Public Class frmItemsEdit
             End If
 
             ' If the type changed and the list shows only one type, the edited item drops out of
-            ' the refilled list, so the row above its old index is selected.
-            If cboTypes.SelectedValue <> origTypeID And frmItemsSet.cbxAllTypes.Checked = False And frmItemsSet.DataGridView1.Rows.Count > 1 Then
+            ' the refilled list, so the row above its old index is selected (the first row stays).
+            If cboTypes.SelectedValue <> origTypeID And frmItemsSet.cbxAllTypes.Checked = False And frmItemsSet.DataGridView1.Rows.Count > 1 And origRow > 0 Then
                 frmItemsSet.DataGridView1.Rows(origRow - 1).Selected = True
                 frmItemsSet.DataGridView1.CurrentCell = frmItemsSet.DataGridView1(frmItemsSet.DataGridView1.Columns.FirstVisibleColumn().Index, origRow - 1)
             Else
@@ -506,7 +512,7 @@ Public Class frmItemsEdit
             MsgBox(ex.Message)
         End Try
 
-    End Sub
+    End Function
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
         Me.Close()
@@ -523,6 +529,9 @@ Public Class frmItemsEdit
                 ' 8 is Backspace and 127 is Delete.
                 If key <> 8 And key <> 46 And key <> 127 Then '46 = '.'
                     ' Not numbers 0..9, not backspace, Delete key, or . so don't do anything
+                    e.Handled = True
+                ElseIf key = 46 AndAlso decimalLoc <> -1 Then
+                    ' A second decimal point is refused.
                     e.Handled = True
                 End If
             Else
@@ -625,7 +634,7 @@ Public Class frmItemsEdit
                 .Add(New SqlParameter("@InvItemName", txtName.Text))
                 .Add(New SqlParameter("@InvItemDescription", txtDescription.Text))
                 .Add(New SqlParameter("@InventoryTypeName", newTypeName))
-                .Add(New SqlParameter("@InventoryItemCost", txtItemCost.Text))
+                .Add(New SqlParameter("@InventoryItemCost", newCost))
                 .AddWithValue("@ItemID", itemID)
             End With
             myCommand.ExecuteNonQuery()

@@ -126,12 +126,14 @@ Public Class frmMain
     Public Shared Function isExpressInstalled() As Boolean
 
 
-        ' A successful Fill is taken as proof the database is reachable. Only a
-        ' ManagementException yields False; any other exception reaches the caller.
+        ' A successful Fill is taken as proof the database is reachable. A
+        ' ManagementException or a database error yields False.
         Try
             frmTypesSet.InventoryItemsTableAdapter.Fill(frmTypesSet.DataSet1.InventoryItems)
             Return True
         Catch ex As ManagementException
+            Return False
+        Catch ex As SqlException
             Return False
         End Try
 

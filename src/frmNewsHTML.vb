@@ -8,7 +8,7 @@ Public Class frmNewsHTML
         WebBrowser1.IsWebBrowserContextMenuEnabled = False ' Disable the right-click context menu
 
         ' This page is requested each time the form loads.
-        WebBrowser1.Url = New Uri("http://www.news-host.example/downloads/InAppInfo/InventoryManager/NewsHTML.html")
+        WebBrowser1.Url = New Uri("https://www.news-host.example/downloads/InAppInfo/InventoryManager/NewsHTML.html")
 
         ' FormButtonBuyNow decides whether the offer button and registration code are shown. The
         ' click handler checks it again before opening the purchase link.

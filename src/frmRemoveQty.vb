@@ -78,7 +78,9 @@ Public Class frmRemoveQty
 
 
         Catch ex As Exception
-            MsgBox(ex.Message)
+            ' Handed on to Activated, which shows it and closes the dialog, so that no save is
+            ' made with fields that were not read.
+            Throw
         Finally
             If CNDB.State = ConnectionState.Open Then
                 CNDB.Close()

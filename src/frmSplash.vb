@@ -260,12 +260,12 @@ Public Class frmSplash
             ' on the message wording. Other failures are ignored and the column is left as it is.
             If ex.Message.Contains("Invalid column name") Then
                 Try
-                    Dim strNullable As String = "NOT NULL"
+                    ' A NOT NULL column gets a default ('' or 0), since SQL Server refuses to add
+                    ' one without a default to a table that already has rows.
+                    Dim strNullable As String = "NOT NULL DEFAULT " & If(datatype.StartsWith("varchar"), "''", "0")
                     If nullable = True Then
                         strNullable = "NULL"
                     End If
-                    ' SQL Server refuses to add a NOT NULL column with no default to a table that
-                    ' already has rows. The error is then shown and the flag below stays False.
                     Dim myCommand As New SqlCommand("ALTER TABLE " & table & " ADD " & column & " " & datatype & " " & strNullable, conn)
                     myCommand.ExecuteNonQuery()
                     ' Flags are set only in the run that actually adds the column, so the matching
@@ -318,17 +318,17 @@ Public Class frmSplash
                     Dim myDBdataReader2 = myCommand2.ExecuteReader
                     Dim CheckedIn As Boolean = False
                     If myDBdataReader2.HasRows Then
-                        ' CheckedIn is reset for every row, so only the last row read decides.
-                        ' There is no ORDER BY, so which row comes last is up to the server.
-                        While myDBdataReader2.Read
+                        ' The rows are read until one has a NULL CheckedInDate, so any open
+                        ' checkout keeps the item out, whatever order the server returns them in.
+                        While Not CheckedIn AndAlso myDBdataReader2.Read
                             CheckedIn = False
                             If IsDBNull(myDBdataReader2("CheckedInDate")) Then
                                 CheckedIn = True
                             End If
                         End While
-                        ' CheckedIn True here means the last checkout row has a NULL
-                        ' CheckedInDate, and the item keeps CheckedOut=1. Otherwise it is set to
-                        ' 0. Items with no CheckOutInfo rows are not touched.
+                        ' CheckedIn True here means a checkout row has a NULL CheckedInDate, and
+                        ' the item keeps CheckedOut=1. Otherwise it is set to 0. Items with no
+                        ' CheckOutInfo rows are not touched.
                         If CheckedIn = False Then
                             CommandItemCheckedIn = New SqlCommand("UPDATE InventoryItems SET CheckedOut=0 WHERE InvItemID = @InvItemID", conn)
                             CommandItemCheckedIn.Parameters.AddWithValue("@InvItemID", myDBdataReader("InvItemID"))
@@ -573,6 +573,10 @@ Public Class frmSplash
         Catch ex As Exception
             MsgBox(ex.Message)
             'Row Most likely already updated
+        Finally
+            If conn.State = ConnectionState.Open Then
+                conn.Close()
+            End If
         End Try
     End Sub
     Private Sub sUpdateCheckOutInfoCost()
@@ -668,7 +672,7 @@ Public Class frmSplash
             sUpdateCheckOutTableUpdatedCheckInDate()
         End If
         If CheckOutTableUpdatedQtyCheckedOut Then
-            sUpdateCheckOutTableUpdatedCheckInDate()
+            sUpdateCheckOutInfoTableQtyCheckedOut()
         End If
 
         ' Runs before sUpdateCheckOutInfoCost, so item costs are already 0.00 when that copies

@@ -30,7 +30,7 @@ Public Class frmTypesAdd
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         ' Only an empty name is rejected; a name of spaces passes.
         If txtName.Text <> "" Then
-            sSaveInventoryType()
+            If Not sSaveInventoryType() Then Exit Sub
             frmTypesSet.Enabled = True
             Me.Close()
             Me.SettingsSaved = True
@@ -47,7 +47,7 @@ Public Class frmTypesAdd
             ' Choosing Cancel in the prompt matches neither branch, so the form stays open with
             ' its input.
             If customerPrompt = DialogResult.Yes Then
-                sSaveInventoryType()
+                If Not sSaveInventoryType() Then Exit Sub
                 frmTypesSet.Enabled = True
                 Me.Close()
             ElseIf customerPrompt = DialogResult.No Then
@@ -68,16 +68,18 @@ Public Class frmTypesAdd
     End Sub
 
     ' Save data and update data set (needed for linking to inventory form)
-    Private Sub sSaveInventoryType()
+    ' False when the insert failed and its error was shown
+    Private Function sSaveInventoryType() As Boolean
         Try
             frmTypesSet.InventoryTypesTableAdapter.Insert(txtName.Text, txtDescription.Text)
+            sSaveInventoryType = True
 
             ' Reload the parent form's table so the new type appears in its list.
             frmTypesSet.InventoryTypesTableAdapter.Fill(frmTypesSet.DataSet1.InventoryTypes)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
-    End Sub
+    End Function
 
     ' Marks the entry as unsaved when the name changes
     Private Sub txtName_TextChanged(sender As Object, e As EventArgs) Handles txtName.TextChanged
@@ -104,7 +106,7 @@ Public Class frmTypesAdd
 
     Private Sub btnSaveAddAnother_Click(sender As Object, e As EventArgs) Handles btnSaveAddAnother.Click
         If txtName.Text <> "" Then
-            sSaveInventoryType()
+            If Not sSaveInventoryType() Then Exit Sub
             txtName.Text = ""
             txtDescription.Text = ""
             txtName.Focus()
@@ -119,7 +121,7 @@ Public Class frmTypesAdd
 
     Private Sub btnSaveAddSimilar_Click(sender As Object, e As EventArgs) Handles btnSaveAddSimilar.Click
         If txtName.Text <> "" Then
-            sSaveInventoryType()
+            If Not sSaveInventoryType() Then Exit Sub
             txtName.Text = txtName.Text
             txtDescription.Text = txtDescription.Text
             txtName.Focus()

@@ -5,11 +5,11 @@ Public Class frmTypesEdit
 
     Private Sub frmTypes_Edit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
-            ItemID = frmTypesSet.DataGridView1.SelectedCells(0).Value
-            origName = frmTypesSet.DataGridView1.SelectedCells(1).Value
-            origDesc = frmTypesSet.DataGridView1.SelectedCells(2).Value
-            txtName.Text = frmTypesSet.DataGridView1.SelectedCells(1).Value
-            txtDescription.Text = frmTypesSet.DataGridView1.SelectedCells(2).Value
+            ItemID = frmTypesSet.DataGridView1.SelectedRows(0).Cells(0).Value
+            origName = frmTypesSet.DataGridView1.SelectedRows(0).Cells(1).Value
+            origDesc = frmTypesSet.DataGridView1.SelectedRows(0).Cells(2).Value
+            txtName.Text = frmTypesSet.DataGridView1.SelectedRows(0).Cells(1).Value
+            txtDescription.Text = frmTypesSet.DataGridView1.SelectedRows(0).Cells(2).Value
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -18,7 +18,11 @@ Public Class frmTypesEdit
         If txtName.Text <> origName Or txtDescription.Text <> origDesc Then
             Dim scnChange As DialogResult = MsgBox("Inventory type has not been saved." & Environment.NewLine & Environment.NewLine & "Save now?", vbYesNoCancel, Title:="Item not saved")
             If scnChange = vbYes Then
-                sSaveInventoryType()
+                If txtName.Text = "" Then
+                    MsgBox("Name can not be left blank.", vbOKOnly, "Please enter a name")
+                    Exit Sub
+                End If
+                If Not sSaveInventoryType() Then Exit Sub
                 frmTypesSet.Enabled = True
                 Me.Close()
             ElseIf scnChange = vbNo Then
@@ -37,15 +41,19 @@ Public Class frmTypesEdit
         If txtName.Text = "" Then
             MsgBox("Name can not be left blank.", vbOKOnly, "Please enter a name")
         Else
-            sSaveInventoryType()
+            If Not sSaveInventoryType() Then Exit Sub
             Me.Close()
         End If
     End Sub
 
-    Private Sub sSaveInventoryType()
+    ''' <summary>
+    ''' False when the type could not be updated; the error has then been shown.
+    ''' </summary>
+    Private Function sSaveInventoryType() As Boolean
         Try
             Dim iCurRow As Integer = frmTypesSet.DataGridView1.CurrentRow.Index
             frmTypesSet.InventoryTypesTableAdapter.Update(txtName.Text, txtDescription.Text, ItemID, origName, origDesc, ItemID)
+            sSaveInventoryType = True
             frmTypesSet.InventoryTypesTableAdapter.Fill(frmTypesSet.DataSet1.InventoryTypes)
             frmTypesSet.DataGridView1.Rows.Item(iCurRow).Selected = True
             Dim targetColumn As DataGridViewColumn = frmTypesSet.DataGridView1.Columns.FirstVisibleColumn()
@@ -53,5 +61,5 @@ Public Class frmTypesEdit
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
-    End Sub
+    End Function
 End Class

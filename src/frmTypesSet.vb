@@ -122,7 +122,7 @@ Public Class frmTypesSet
                           "Delete this row?") = MsgBoxResult.Yes Then
                     ' The delete uses the selected row's three cell values. It then refills the
                     ' table because TypeCount and the grid are both read from the in-memory table.
-                    Me.InventoryTypesTableAdapter.Delete(DataGridView1.SelectedCells(0).Value, DataGridView1.SelectedCells(1).Value, DataGridView1.SelectedCells(2).Value)
+                    Me.InventoryTypesTableAdapter.Delete(DataGridView1.SelectedRows(0).Cells(0).Value, DataGridView1.SelectedRows(0).Cells(1).Value, DataGridView1.SelectedRows(0).Cells(2).Value)
                     Me.InventoryTypesTableAdapter.Fill(Me.DataSet1.InventoryTypes)
 
 
@@ -147,7 +147,7 @@ Public Class frmTypesSet
             Dim arrItemsOfTheTypesDataRows() As DataRow
             ' The selected ID is joined into the filter as a number, so the result is every item
             ' row whose InvType equals that ID.
-            arrItemsOfTheTypesDataRows = Me.DataSet1.InventoryItems.Select("InvType = " & DataGridView1.SelectedCells(0).Value)
+            arrItemsOfTheTypesDataRows = Me.DataSet1.InventoryItems.Select("InvType = " & DataGridView1.SelectedRows(0).Cells(0).Value)
 
             ' GetUpperBound(0) is -1 for an empty array, so the flag is True only when at least
             ' one item uses this type.

@@ -159,8 +159,8 @@ Public Class CheckInTests
                End Sub)
     End Sub
 
-    ' Check in finds records by barcode and name as written: a quote in the type or item name, a *
-    ' in the barcode; several open records with the barcode raise the alert and limit the list to
+    ' Check in finds records by barcode and name as written: a quote or brace in the type or item
+    ' name, a * or brace in the barcode, with Contains and Begins with; several open records with the barcode raise the alert and limit the list to
     ' them, whatever type was shown; a permanent check-out is refused.
     <Fact>
     Public Sub ScanAndNameFilterMatchLiterally()
@@ -170,12 +170,12 @@ Public Class CheckInTests
                    Db.Reset()
                    Defaults()
                    Dim cables = Db.AddType("Cables")
-                   Dim toys = Db.AddType("Kid's Toys")
+                   Dim toys = Db.AddType("Kid's {Toys}")
                    CheckOut(Db.AddItem(cables, "Cable", 1), "Dan", 1)
-                   Dim doll = Db.AddItem(toys, "O'Brien Doll", 2, "B*1")
+                   Dim doll = Db.AddItem(toys, "O'Brien {Doll}", 2, "B*{1}")
                    Dim ann = CheckOut(doll, "Ann", 1)
                    Dim bob = CheckOut(doll, "Bob", 1)
-                   CheckOut(Db.AddItem(toys, "OBrien Doll", 1, "BB1"), "Cy", 1)
+                   CheckOut(Db.AddItem(toys, "OBrien Doll", 1, "BB{1}"), "Cy", 1)
                    Dim fixed = Db.AddItem(toys, "Fixed", 1, "P-1")
                    Db.Exec("UPDATE InventoryItems SET PermanentCheckOut = 1 WHERE InvItemID = @p0", fixed)
                    CheckOut(fixed, "Shop", 1)
@@ -184,7 +184,7 @@ Public Class CheckInTests
                    UI.Drive(Sub() Forms.frmMain.btnCheckItemIn.PerformClick(),
                             UI.Step(Of frmCheckIn)(Sub(f)
                                                        Assert.Equal("Dan", names(f))
-                                                       f.txtBarcode.Text = "B*1"
+                                                       f.txtBarcode.Text = "B*{1}"
                                                        f.btnGo.PerformClick()
                                                    End Sub, AddressOf UI.Activated),
                             UI.Box(DialogResult.Yes, texts),
@@ -195,6 +195,13 @@ Public Class CheckInTests
                                                        Assert.Equal("Ann,Bob,Cy", names(f))
                                                        f.txtFilter.Text = "O'B"
                                                        Assert.Equal("Ann,Bob", names(f))
+                                                       f.txtFilter.Text = "{D"
+                                                       Assert.Equal("", names(f))
+                                                       f.radFilterContains.Checked = True
+                                                       Assert.Equal("Ann,Bob", names(f))
+                                                       f.radFilterBegins.Checked = True
+                                                       Assert.Equal("", names(f))
+                                                       f.txtFilter.Text = ""
                                                        f.txtBarcode.Text = "P-1"
                                                        f.btnGo.PerformClick()
                                                    End Sub),

@@ -49,6 +49,10 @@ Public Class ExportTests
                                                     End Sub))
                    Dim rows = Export(Of frmTypesSet)(Sub() Forms.frmMain.btnSetTypes.PerformClick(), Sub(f) f.ExportToExcelToolStripMenuItem.PerformClick())
                    Assert.Equal({"ID|Name|Description", paint & "|Paint|", tools & "|Tools|"}, rows.Take(1).Concat(rows.Skip(1).OrderBy(Function(r) r.Split("|"c)(1))))
+                   ' The export tells its caller that the file was saved.
+                   Dim saved = False
+                   UI.Drive(Sub() saved = New ExcelExporter().Export(Forms.frmTypesSet.DataGridView1, IO.Path.Combine(IO.Path.GetTempPath(), "types.xls"), False), UI.Box(DialogResult.No))
+                   Assert.True(saved)
                End Sub)
     End Sub
 

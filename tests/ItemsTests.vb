@@ -58,6 +58,7 @@ Public Class ItemsTests
                End Sub)
     End Sub
 
+    ' A cost that can't be read is refused and the dialog stays open with what was typed.
     <Fact>
     Public Sub AddItem()
         UI.Run(Sub()
@@ -65,16 +66,23 @@ Public Class ItemsTests
                    UI.Watch(Forms.frmItemsAdd)
                    Db.Reset()
                    Dim tools = Db.AddType("Tools")
+                   Dim texts As New List(Of String)
                    UI.Drive(Sub() Forms.frmMain.btnSetItems.PerformClick(),
                             UI.Step(Of frmItemsSet)(Sub(f) f.btnAddNew.PerformClick()),
                             UI.Step(Of frmItemsAdd)(Sub(f)
                                                         f.txtName.Text = "Hammer"
                                                         f.txtDescription.Text = "Claw"
                                                         f.txtBarcode.Text = "111"
-                                                        f.txtItemCost.Text = "12.50"
+                                                        f.txtItemCost.Text = "."
                                                         f.txtQty.Text = "4"
                                                         f.btnSave.PerformClick()
                                                     End Sub, AddressOf UI.Activated),
+                            UI.Box(DialogResult.OK, texts),
+                            UI.Step(Of frmItemsAdd)(Sub(f)
+                                                        Assert.Equal("Hammer", f.txtName.Text)
+                                                        f.txtItemCost.Text = "12.50"
+                                                        f.btnSave.PerformClick()
+                                                    End Sub),
                             UI.Step(Of frmItemsSet)(Sub(f)
                                                         Assert.Equal({"Hammer"}, Names(f))
                                                         f.Close()
@@ -83,12 +91,14 @@ Public Class ItemsTests
                    Assert.Equal({"Claw", "111"}, {added("InvItemDescription"), added("Barcode")})
                    Assert.Equal({12.5D, 4D, CDec(tools)}, {CDec(added("InvItemCost")), CDec(added("Quantity")), CDec(added("InvType"))})
                    Assert.False(CBool(added("CheckedOut")))
+                   Assert.Equal(1, texts.Count)
                End Sub)
     End Sub
 
-    ' With ForceUniqueBarcodes a used barcode is refused; an unregistered copy holds 10 items.
+    ' With ForceUniqueBarcodes and ForceUniqueSerial a used barcode or serial is refused, also when
+    ' Cancel's "Save now?" is answered Yes; an unregistered copy holds 10 items.
     <Fact>
-    Public Sub AddRefusesAUsedBarcodeAndAnEleventhItem()
+    Public Sub AddRefusesAUsedBarcodeOrSerialAndAnEleventhItem()
         UI.Run(Sub()
                    Program.Start()
                    UI.Watch(Forms.frmItemsAdd)
@@ -97,8 +107,10 @@ Public Class ItemsTests
                    For i = 1 To 9
                        Db.AddItem(tools, "Item" & i, 1, "B" & i)
                    Next
+                   Db.Exec("UPDATE InventoryItems SET SerialNumber = 'S-1' WHERE Barcode = 'B1'")
                    Dim texts As New List(Of String)
                    MySettings.Default.ForceUniqueBarcodes = True
+                   MySettings.Default.ForceUniqueSerial = True
                    Try
                        UI.Drive(Sub() Forms.frmMain.btnSetItems.PerformClick(),
                                 UI.Step(Of frmItemsSet)(Sub(f) f.btnAddNew.PerformClick()),
@@ -110,6 +122,13 @@ Public Class ItemsTests
                                 UI.Box(DialogResult.OK, texts),
                                 UI.Step(Of frmItemsAdd)(Sub(f)
                                                             f.txtBarcode.Text = "B10"
+                                                            f.txtSerialNumber.Text = "S-1"
+                                                            f.btnCancel.PerformClick()
+                                                        End Sub),
+                                UI.Box(DialogResult.Yes, texts),
+                                UI.Box(DialogResult.OK, texts),
+                                UI.Step(Of frmItemsAdd)(Sub(f)
+                                                            f.txtSerialNumber.Text = ""
                                                             f.btnSave.PerformClick()
                                                         End Sub),
                                 UI.Step(Of frmItemsSet)(Sub(f) f.btnAddNew.PerformClick(), Function(f) f.Enabled),
@@ -121,17 +140,22 @@ Public Class ItemsTests
                                 UI.Step(Of frmItemsSet)(Sub(f) f.Close(), Function(f) f.Enabled))
                    Finally
                        MySettings.Default.ForceUniqueBarcodes = False
+                       MySettings.Default.ForceUniqueSerial = False
                    End Try
-                   Assert.Equal(2, texts.Count)
+                   Assert.Equal(4, texts.Count)
                    Assert.StartsWith("Barcode already used.", texts(0))
-                   Assert.StartsWith("Unregistered version has 10 item limit.", texts(1))
+                   Assert.StartsWith("Inventory item has not been saved.", texts(1))
+                   Assert.StartsWith("Serial Number already used.", texts(2))
+                   Assert.StartsWith("Unregistered version has 10 item limit.", texts(3))
                    Assert.Equal(10, Db.Scalar("SELECT COUNT(*) FROM InventoryItems"))
                    Assert.Equal("B10", Db.Scalar("SELECT Barcode FROM InventoryItems WHERE InvItemName = 'Tenth'"))
                End Sub)
     End Sub
 
     ' An item with check out records: with ItemUpdatePrompt AlwaysAsk (as the start sets it for an
-    ' unregistered copy) the user is asked, and the records take the new name and type.
+    ' unregistered copy) the user is asked, and the records take the new name and type, and the
+    ' item's cost while cost entry is off. A cost that can't be read is refused and the form stays
+    ' open.
     <Fact>
     Public Sub EditItemAndItsCheckOutRecords()
         UI.Run(Sub()
@@ -140,27 +164,46 @@ Public Class ItemsTests
                    Dim tools = Db.AddType("Tools")
                    Db.AddType("Paint")
                    Dim id = Db.AddItem(tools, "Hammer", 3)
-                   Db.Exec("INSERT INTO CheckOutInfo (ItemID, CheckedOutTo, CheckedOutDate, ChkOutInvItemName, ChkOutInvItemDescription, ChkOutInvTypeName, ChkOutInvItemCost, QtyCheckedOut) VALUES (@p0, 'Ann', '2024-01-02', 'Hammer', 'desc', 'Tools', 2.5, 1)", id)
+                   Db.Exec("UPDATE InventoryItems SET InvItemCost = 7.25 WHERE InvItemID = @p0", id)
+                   Db.Exec("INSERT INTO CheckOutInfo (ItemID, CheckedOutTo, CheckedOutDate, ChkOutInvItemName, ChkOutInvItemDescription, ChkOutInvTypeName, ChkOutInvItemCost, QtyCheckedOut) VALUES (@p0, 'Ann', '2024-01-02', 'Hammer', 'desc', 'Tools', 7.25, 1)", id)
                    MySettings.Default.ItemUpdatePrompt = "AlwaysAsk"
                    Dim texts As New List(Of String)
-                   UI.Drive(Sub() Forms.frmMain.btnSetItems.PerformClick(),
-                            UI.Step(Of frmItemsSet)(Sub(f) f.btnEditSelected.PerformClick()),
-                            UI.Step(Of frmItemsEdit)(Sub(f)
-                                                         Assert.Equal("Hammer", f.txtName.Text)
-                                                         Assert.Equal("3", f.txtQty.Text)
-                                                         f.txtName.Text = "Claw hammer"
-                                                         f.cboTypes.Text = "Paint"
-                                                         f.btnSave.PerformClick()
-                                                     End Sub),
-                            UI.Box(DialogResult.Yes, texts),
-                            UI.Step(Of frmItemsSet)(Sub(f)
-                                                        Assert.Equal({"Claw hammer"}, Names(f))
-                                                        Assert.Equal("Paint", f.DataGridView1(1, 0).Value)
-                                                        f.Close()
-                                                    End Sub, Function(f) f.Enabled))
-                   Assert.StartsWith("This Item has check out records.", texts.Single())
+                   MySettings.Default.CostEnabled = False
+                   Try
+                       UI.Drive(Sub() Forms.frmMain.btnSetItems.PerformClick(),
+                                UI.Step(Of frmItemsSet)(Sub(f) f.btnEditSelected.PerformClick()),
+                                UI.Step(Of frmItemsEdit)(Sub(f)
+                                                             Assert.Equal("Hammer", f.txtName.Text)
+                                                             Assert.Equal("3", f.txtQty.Text)
+                                                             f.txtName.Text = "Claw hammer"
+                                                             f.cboTypes.Text = "Paint"
+                                                             f.btnSave.PerformClick()
+                                                         End Sub),
+                                UI.Box(DialogResult.Yes, texts),
+                                UI.Step(Of frmItemsSet)(Sub(f)
+                                                            Assert.Equal({"Claw hammer"}, Names(f))
+                                                            Assert.Equal("Paint", f.DataGridView1(1, 0).Value)
+                                                            MySettings.Default.CostEnabled = True
+                                                            f.btnEditSelected.PerformClick()
+                                                        End Sub, Function(f) f.Enabled),
+                                UI.Step(Of frmItemsEdit)(Sub(f)
+                                                             f.txtItemCost.Text = "."
+                                                             f.btnSave.PerformClick()
+                                                         End Sub),
+                                UI.Box(DialogResult.No, texts),
+                                UI.Box(DialogResult.OK, texts),
+                                UI.Step(Of frmItemsEdit)(Sub(f) f.btnCancel.PerformClick()),
+                                UI.Step(Of frmItemsSet)(Sub(f) f.Close(), Function(f) f.Enabled))
+                   Finally
+                       MySettings.Default.CostEnabled = True
+                   End Try
+                   Assert.Equal(3, texts.Count)
+                   Assert.StartsWith("This Item has check out records.", texts(0))
+                   Assert.StartsWith("This Item has check out records.", texts(1))
                    Assert.Equal("Claw hammer", Db.Scalar("SELECT ChkOutInvItemName FROM CheckOutInfo"))
                    Assert.Equal("Paint", Db.Scalar("SELECT ChkOutInvTypeName FROM CheckOutInfo"))
+                   Assert.Equal(7.25D, CDec(Db.Scalar("SELECT ChkOutInvItemCost FROM CheckOutInfo")))
+                   Assert.Equal(7.25D, CDec(Db.Scalar("SELECT InvItemCost FROM InventoryItems")))
                End Sub)
     End Sub
 

@@ -13,6 +13,17 @@ Public Class ReportTests
         grid.CurrentCell = row.Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
     End Sub
 
+    ' Runs the action with the culture of a user whose calendar is not the Gregorian one.
+    Private Shared Sub InSaudiArabianCulture(action As Action)
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ar-SA")
+        Try
+            action()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
     Private Shared Function Names(grid As DataGridView, column As String) As String
         Return String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(column).Value)).OrderBy(Function(s) s))
     End Function
@@ -26,7 +37,7 @@ Public Class ReportTests
                    MySettings.Default.CheckInQtyEqualsQtyOut = False
                    Dim t = Db.AddType("Tools")
                    Dim drill = Db.AddItem(t, "Drill", 3)
-                   Dim saw = Db.AddItem(t, "Saw", 0)
+                   Dim saw = Db.AddItem(t, "Saw", 0, "S{1}")
                    Dim id = AddCheckOut(drill, "Drill", "Ann", 5, Today)
                    AddCheckOut(saw, "Saw", "Bob", 1, Today)
                    AddCheckOut(drill, "Drill", "Cy", 1, Today.AddDays(-3), Today.AddDays(-2))
@@ -37,6 +48,18 @@ Public Class ReportTests
                                                                    f.txtCheckedOutToFilter.Text = "bob"
                                                                    f.btnFilter.PerformClick()
                                                                    Assert.Equal("Saw", Names(f.DataGridView1, "ItemName"))
+                                                                   ' A brace is text; the dates are read alike in every culture.
+                                                                   f.txtCheckedOutToFilter.Text = ""
+                                                                   f.txtBarcodeFilter.Text = "{1"
+                                                                   f.btnFilter.PerformClick()
+                                                                   Assert.Equal("Saw", Names(f.DataGridView1, "ItemName"))
+                                                                   f.txtBarcodeFilter.Text = ""
+                                                                   f.cbxOut.Checked = True
+                                                                   f.DateTimePicker1.Value = Today
+                                                                   f.DateTimePicker2.Value = Today
+                                                                   InSaudiArabianCulture(AddressOf f.btnFilter.PerformClick)
+                                                                   f.cbxOut.Checked = False
+                                                                   Assert.Equal("Drill,Saw", Names(f.DataGridView1, "ItemName"))
                                                                    f.btnClearFilter.PerformClick()
                                                                    SelectRow(f.DataGridView1, "ItemName", "Drill")
                                                                    f.CheckItemInToolStripMenuItem.PerformClick()
@@ -143,7 +166,7 @@ Public Class ReportTests
                    Db.Reset()
                    Dim drill = Db.AddItem(Db.AddType("Tools"), "Drill", 3)
                    AddCheckOut(drill, "Drill", "Ann", 1, Today)
-                   Dim bob = AddCheckOut(drill, "Drill", "Bob 50%", 1, Today.AddDays(-2), Today.AddDays(-1))
+                   Dim bob = AddCheckOut(drill, "Drill", "Bob {50%}", 1, Today.AddDays(-2), Today.AddDays(-1))
                    AddCheckOut(drill, "Drill", "O'Neil", 1, Today.AddDays(-20), Today.AddDays(-10))
                    Dim texts As New List(Of String)
                    Dim printed = False
@@ -152,29 +175,32 @@ Public Class ReportTests
                    Try
                        UI.Drive(Sub() Forms.frmMain.btnCheckOutHistory.PerformClick(),
                                 UI.Step(Of frmAllCheckOutHistory)(Sub(f)
-                                                                      Assert.Equal("Ann,Bob 50%,O'Neil", Names(f.DataGridView1, "CheckedOutTo"))
+                                                                      Assert.Equal("Ann,Bob {50%},O'Neil", Names(f.DataGridView1, "CheckedOutTo"))
                                                                       Assert.True(f.GroupBox1.Enabled)
                                                                       Assert.False(f.btnRegisterNow.Visible)
-                                                                      ' Quotes and wildcards typed into a filter match literally.
+                                                                      ' Quotes, wildcards and braces typed into a filter match literally.
                                                                       f.txtCheckedOutToFilter.Text = "O'N"
                                                                       f.btnFilter.PerformClick()
                                                                       Assert.Equal("O'Neil", Names(f.DataGridView1, "CheckedOutTo"))
                                                                       f.txtCheckedOutToFilter.Text = "%"
                                                                       f.btnFilter.PerformClick()
-                                                                      Assert.Equal("Bob 50%", Names(f.DataGridView1, "CheckedOutTo"))
+                                                                      Assert.Equal("Bob {50%}", Names(f.DataGridView1, "CheckedOutTo"))
+                                                                      f.txtCheckedOutToFilter.Text = "{5"
+                                                                      f.btnFilter.PerformClick()
+                                                                      Assert.Equal("Bob {50%}", Names(f.DataGridView1, "CheckedOutTo"))
                                                                       f.txtCheckedOutToFilter.Text = ""
                                                                       f.cbxIn.Checked = True
                                                                       f.DateTimePicker3.Value = Today.AddDays(-1)
                                                                       f.DateTimePicker4.Value = Today
-                                                                      f.btnFilter.PerformClick()
-                                                                      Assert.Equal("Bob 50%", Names(f.DataGridView1, "CheckedOutTo"))
+                                                                      InSaudiArabianCulture(AddressOf f.btnFilter.PerformClick)
+                                                                      Assert.Equal("Bob {50%}", Names(f.DataGridView1, "CheckedOutTo"))
                                                                       f.cbxIn.Checked = False
                                                                       f.btnClearFilter.PerformClick()
                                                                       ' An open record can't be deleted.
                                                                       SelectRow(f.DataGridView1, "CheckedOutTo", "Ann")
                                                                       Assert.False(f.btnDeleteSelected.Enabled)
                                                                       Assert.False(f.DeleteRecordToolStripMenuItem.Enabled)
-                                                                      SelectRow(f.DataGridView1, "CheckedOutTo", "Bob 50%")
+                                                                      SelectRow(f.DataGridView1, "CheckedOutTo", "Bob {50%}")
                                                                       f.btnDeleteSelected.PerformClick()
                                                                   End Sub),
                                 UI.Box(DialogResult.Yes, texts),

@@ -12,22 +12,39 @@ Public Class StartTests
                End Sub)
     End Sub
 
-    ' The splash's probe and migrations leave the shipped schema as it is and add a missing
-    ' column; an unexpected message fails the start.
+    ' The splash's probe and migrations leave the shipped schema as it is and add missing columns,
+    ' a NOT NULL one to a table with rows too, each with its own backfill; an item with an open
+    ' record stays out, whatever the order of its records. An unexpected message fails the start.
     <Fact>
-    Public Sub StartMigrationsKeepTheSchemaAndAddAMissingColumn()
+    Public Sub StartMigrationsKeepTheSchemaAndAddMissingColumns()
         UI.Run(Sub()
                    Program.Start()
                    Dim shipped = Columns()
                    Assert.Contains("ChkOutNotes varchar(500) 0", shipped)
                    Restart()
                    Assert.Equal(shipped, Columns())
-                   Db.Exec("ALTER TABLE CheckOutInfo DROP COLUMN ChkOutNotes")
-                   Assert.DoesNotContain(Columns(), Function(c) c.StartsWith("ChkOutNotes "))
+                   Db.Reset()
+                   Dim drill = Db.AddItem(Db.AddType("Tools"), "Drill", 0)
+                   Db.Exec("UPDATE InventoryItems SET CheckedOut = 1 WHERE InvItemID = @p0", drill)
+                   ReportTests.AddCheckOut(drill, "Drill", "Ann", 1, Today)
+                   ReportTests.AddCheckOut(drill, "Drill", "Bob", 1, Today.AddDays(-9), Today.AddDays(-8))
+                   For Each column In {"ChkOutNotes", "QtyCheckedOut", "ChkOutInvItemCost"}
+                       Db.Exec("ALTER TABLE CheckOutInfo DROP COLUMN " & column)
+                       Assert.DoesNotContain(Columns(), Function(c) c.StartsWith(column & " "))
+                   Next
                    Restart()
                    Assert.Equal(shipped, Columns())
                    Assert.True(Forms.frmMain.Visible)
+                   ' The check-in date keeps its place: its own migration did not run again.
+                   Assert.Equal(4, CInt(Db.Scalar("SELECT cid FROM pragma_table_info('CheckOutInfo') WHERE name = 'CheckedInDate'")))
+                   Assert.Equal("1|0.00,1|0.00", CStr(Db.Scalar("SELECT group_concat(QtyCheckedOut || '|' || printf('%.2f', ChkOutInvItemCost)) FROM CheckOutInfo")))
+                   Assert.Equal(True, Db.Scalar("SELECT CheckedOut FROM InventoryItems WHERE InvItemID = @p0", drill))
                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SHA256HashHasItsLength()
+        Assert.Equal(32, New Cryptography().CreateSHA256Hash("ABC").Length)
     End Sub
 
     <Fact>

@@ -47,6 +47,8 @@ Public Class Database
         Public Type As String
         Public NotNull As Boolean
         Public Identity As Boolean
+        ''' <summary>The DEFAULT literal, or Nothing.</summary>
+        Public [Default] As String
         Public Source As String
     End Class
 
@@ -98,7 +100,7 @@ Public Class Database
         Return Query(sql, params)
     End Function
 
-    ''' <summary>ALTER TABLE t ADD c type [NULL|NOT NULL], ALTER COLUMN c type [NULL|NOT NULL] or DROP COLUMN c, done by rebuilding the table.</summary>
+    ''' <summary>ALTER TABLE t ADD c type [NULL|NOT NULL [DEFAULT x]], ALTER COLUMN c type [NULL|NOT NULL] or DROP COLUMN c, done by rebuilding the table.</summary>
     Private Sub AlterTable(table As String, action As String, definition As String)
         Dim columns = ReadColumns(table)
         If columns.Count = 0 Then Throw New SqlServerException(4902, $"Cannot find the object ""{table}"" because it does not exist or you do not have permissions.")
@@ -106,7 +108,7 @@ Public Class Database
         Dim index = columns.FindIndex(Function(c) c.Name.Equals(column.Name, StringComparison.OrdinalIgnoreCase))
         If action = "ADD" Then
             If index >= 0 Then Throw New SqlServerException(2705, $"Column names in each table must be unique. Column name '{column.Name}' in table '{table}' is specified more than once.")
-            If column.NotNull AndAlso CLng(Scalar($"SELECT COUNT(*) FROM [{table}]")) > 0 Then
+            If column.NotNull AndAlso column.Default Is Nothing AndAlso CLng(Scalar($"SELECT COUNT(*) FROM [{table}]")) > 0 Then
                 Throw New SqlServerException(4901, $"ALTER TABLE only allows columns to be added that can contain nulls, or have a DEFAULT definition specified, or the column being added is an identity or timestamp column, or alternatively if none of the previous conditions are satisfied the table must be empty to allow addition of this column. Column '{column.Name}' cannot be added to non-empty table '{table}' because it does not satisfy these conditions.")
             End If
             columns.Add(column)
@@ -142,30 +144,33 @@ Public Class Database
     Private Function ReadColumns(table As String) As List(Of ColumnDef)
         Dim columns As New List(Of ColumnDef)
         Using cmd = Conn.CreateCommand()
-            cmd.CommandText = "SELECT name, type, ""notnull"", pk FROM pragma_table_info(@table)"
+            cmd.CommandText = "SELECT name, type, ""notnull"", pk, dflt_value FROM pragma_table_info(@table)"
             cmd.Parameters.AddWithValue("@table", table)
             Using reader = cmd.ExecuteReader()
                 While reader.Read()
                     columns.Add(New ColumnDef With {.Name = reader.GetString(0), .Type = reader.GetString(1), .NotNull = reader.GetBoolean(2),
-                        .Identity = reader.GetInt32(3) > 0 AndAlso reader.GetString(1) = "INTEGER", .Source = reader.GetString(0)})
+                        .Identity = reader.GetInt32(3) > 0 AndAlso reader.GetString(1) = "INTEGER", .Source = reader.GetString(0),
+                        .Default = If(reader.IsDBNull(4), Nothing, reader.GetString(4))})
                 End While
             End Using
         End Using
         Return columns
     End Function
 
-    ''' <summary>Parses "Name type [IDENTITY(1,1)] [NULL|NOT NULL] [CONSTRAINT x] [PRIMARY KEY]".</summary>
+    ''' <summary>Parses "Name type [IDENTITY(1,1)] [NULL|NOT NULL] [DEFAULT x] [CONSTRAINT x] [PRIMARY KEY]"; x of DEFAULT is a number or a '...' string.</summary>
     Private Shared Function ParseColumn(definition As String) As ColumnDef
         Dim m = Regex.Match(definition.Trim(), "^(\[[^\]]+\]|\w+)\s+(\w+(?:\s*\([^)]*\))?)(.*)$", RegexOptions.Singleline)
+        Dim d = Regex.Match(m.Groups(3).Value, "\bDEFAULT\s+('(?:[^']|'')*'|[-+]?[\d.]+)", RegexOptions.IgnoreCase)
         Return New ColumnDef With {.Name = Unbracket(m.Groups(1).Value), .Type = Regex.Replace(m.Groups(2).Value, "\s", ""),
             .NotNull = Regex.IsMatch(m.Groups(3).Value, "\bNOT\s+NULL\b|\bPRIMARY\s+KEY\b", RegexOptions.IgnoreCase),
-            .Identity = Regex.IsMatch(m.Groups(3).Value, "\bIDENTITY\b", RegexOptions.IgnoreCase)}
+            .Identity = Regex.IsMatch(m.Groups(3).Value, "\bIDENTITY\b", RegexOptions.IgnoreCase),
+            .Default = If(d.Success, d.Groups(1).Value, Nothing)}
     End Function
 
     ''' <summary>The SQLite column definition. An identity is SQLite's AUTOINCREMENT key, so numbers are not reused.</summary>
     Private Shared Function Ddl(column As ColumnDef) As String
         If column.Identity Then Return $"[{column.Name}] INTEGER PRIMARY KEY AUTOINCREMENT"
-        Dim text = $"[{column.Name}] {column.Type}" & If(column.NotNull, " NOT NULL", "")
+        Dim text = $"[{column.Name}] {column.Type}" & If(column.NotNull, " NOT NULL", "") & If(column.Default IsNot Nothing, " DEFAULT " & column.Default, "")
         Select Case BaseType(column.Type)
             Case "varchar", "nvarchar", "char", "nchar", "text", "ntext" : text &= " COLLATE NOCASE"
             Case "datetime", "smalldatetime", "date", "datetime2" : text &= " COLLATE TSQLDATE"
