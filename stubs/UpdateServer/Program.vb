@@ -1,6 +1,5 @@
 ' Stand-in for the program's web server: www.updates.example (version.html, news.html read by
-' clsCheckForUpdate and clsCheckForSpecialNews) and www.news-host.example (NewsHTML.html shown by
-' frmNewsHTML). It answers as an HTTP proxy on localhost, so the program reaches it unchanged when
+' clsCheckForUpdate and clsCheckForSpecialNews). It answers as an HTTP proxy on localhost, so the program reaches it unchanged when
 ' it runs with http_proxy=http://localhost:8080. A request "GET http://host/path HTTP/1.1" gets the
 ' file <root>/host/path, or 404.
 '
