@@ -179,7 +179,7 @@ Public Class frmCheckOut
                 ' With several matches, the item list is limited to that barcode. The type and
                 ' name filters stay disabled until Clear Barcode Filter is used.
                 If dr.Length > 1 Then
-                    InventoryItemsBindingSource.Filter = String.Format("Barcode LIKE '" & EscapeLikeValue(txtBarcode.Text) & "' AND CheckedOut = FALSE")
+                    InventoryItemsBindingSource.Filter = "Barcode LIKE '" & EscapeLikeValue(txtBarcode.Text) & "' AND CheckedOut = FALSE"
 
                     If frmMain.ShowMultiBarcodeFoundAlert = True Then
                         If (MsgBox(dr.Length & " items found with this barcode. Please ensure you are checking in the correct item." & vbCrLf & vbCrLf & "The Items dropdown has been filtered with results with the barcode '" & txtBarcode.Text & "'" & vbCrLf & vbCrLf & "Do you want to continue to see this message?", vbYesNo, "Multiple items with barcode found") = vbNo) Then
@@ -513,10 +513,10 @@ Public Class frmCheckOut
     Private Sub sItemFilter()
 
         If radFilterContains.Checked Then
-            InventoryItemsBindingSource.Filter = String.Format("InvType = '" & cboTypes.SelectedValue & "' AND CheckedOut = FALSE AND InvItemName LIKE '%" & EscapeLikeValue(txtFilter.Text) & "%'")
+            InventoryItemsBindingSource.Filter = "InvType = '" & cboTypes.SelectedValue & "' AND CheckedOut = FALSE AND InvItemName LIKE '%" & EscapeLikeValue(txtFilter.Text) & "%'"
 
         ElseIf radFilterBegins.Checked Then
-            InventoryItemsBindingSource.Filter = String.Format("InvType = '" & cboTypes.SelectedValue & "' AND CheckedOut = FALSE AND InvItemName LIKE '" & EscapeLikeValue(txtFilter.Text) & "%'")
+            InventoryItemsBindingSource.Filter = "InvType = '" & cboTypes.SelectedValue & "' AND CheckedOut = FALSE AND InvItemName LIKE '" & EscapeLikeValue(txtFilter.Text) & "%'"
 
         End If
 
@@ -547,7 +547,7 @@ Public Class frmCheckOut
     ''' </summary>
     Private Sub radFilterContains_CheckedChanged(sender As Object, e As EventArgs) Handles radFilterContains.CheckedChanged
         If radFilterContains.Checked Then
-            InventoryItemsBindingSource.Filter = String.Format("InvType = '" & cboTypes.SelectedValue & "' AND CheckedOut = FALSE AND InvItemName LIKE '%" & EscapeLikeValue(txtFilter.Text) & "%'")
+            InventoryItemsBindingSource.Filter = "InvType = '" & cboTypes.SelectedValue & "' AND CheckedOut = FALSE AND InvItemName LIKE '%" & EscapeLikeValue(txtFilter.Text) & "%'"
 
             lblFilterCount.Text = String.Format("{0,0}", InventoryItemsBindingSource.Count)
             sFillImageBox(cboItems.SelectedValue)
@@ -563,7 +563,7 @@ Public Class frmCheckOut
 
     Private Sub radFilterBegins_CheckedChanged(sender As Object, e As EventArgs) Handles radFilterBegins.CheckedChanged
         If radFilterBegins.Checked Then
-            InventoryItemsBindingSource.Filter = String.Format("InvType = '" & cboTypes.SelectedValue & "' AND CheckedOut = FALSE AND InvItemName LIKE '" & EscapeLikeValue(txtFilter.Text) & "%'")
+            InventoryItemsBindingSource.Filter = "InvType = '" & cboTypes.SelectedValue & "' AND CheckedOut = FALSE AND InvItemName LIKE '" & EscapeLikeValue(txtFilter.Text) & "%'"
             lblFilterCount.Text = String.Format("{0,0}", InventoryItemsBindingSource.Count)
             sFillImageBox(cboItems.SelectedValue)
             If InventoryItemsBindingSource.Count = 0 Then

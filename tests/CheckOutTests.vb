@@ -154,7 +154,7 @@ Public Class CheckOutTests
                End Sub)
     End Sub
 
-    ' Quotes, brackets, % and * in the name filter and the barcode match only themselves.
+    ' Quotes, brackets, braces, % and * in the name filter and the barcode match only themselves.
     <Fact>
     Public Sub FiltersMatchQuotesAndWildcardsLiterally()
         UI.Run(Sub()
@@ -163,7 +163,7 @@ Public Class CheckOutTests
                    Db.Reset()
                    Defaults()
                    Dim tools = Db.AddType("Tools")
-                   For Each name In {"O'Brien", "OBrien", "50% off", "50 off", "Box [A]", "Box A"}
+                   For Each name In {"O'Brien", "OBrien", "50% off", "50 off", "Box [A]", "Box A", "Cap {L}"}
                        Db.AddItem(tools, name, 1, name.Replace(" ", ""))
                    Next
                    Dim star = Db.AddItem(tools, "Star", 1, "A*1")
@@ -179,6 +179,12 @@ Public Class CheckOutTests
                                                         Assert.Equal("Box [A]", Names(f))
                                                         f.txtFilter.Text = "*"
                                                         Assert.Equal("", Names(f))
+                                                        f.txtFilter.Text = "{L"
+                                                        Assert.Equal("Cap {L}", Names(f))
+                                                        f.radFilterBegins.Checked = True
+                                                        Assert.Equal("", Names(f))
+                                                        f.radFilterContains.Checked = True
+                                                        Assert.Equal("Cap {L}", Names(f))
                                                         f.radFilterBegins.Checked = True
                                                         f.txtBarcode.Text = "A*1"
                                                         f.btnGo.PerformClick()
@@ -231,14 +237,14 @@ Public Class CheckOutTests
                        Dim tools = Db.AddType("Tools")
                        Dim cables = Db.AddType("Cables")
                        Db.AddItem(tools, "Hammer", 1)
-                       Db.AddItem(cables, "Cable A", 1, "M-1")
-                       Db.AddItem(cables, "Cable B", 1, "M-1")
+                       Db.AddItem(cables, "Cable A", 1, "M{1}")
+                       Db.AddItem(cables, "Cable B", 1, "M{1}")
                        Db.AddItem(cables, "Cable C", 1, "M-2")
                        Dim texts As New List(Of String)
                        UI.Drive(Sub() Forms.frmMain.btnCheckItemOut.PerformClick(),
                                 UI.Step(Of frmCheckOut)(Sub(f)
                                                             Assert.Equal(tools, f.cboTypes.SelectedValue)
-                                                            f.txtBarcode.Text = "M-1"
+                                                            f.txtBarcode.Text = "M{1}"
                                                             f.btnGo.PerformClick()
                                                         End Sub, AddressOf UI.Activated),
                                 UI.Box(DialogResult.No, texts),
