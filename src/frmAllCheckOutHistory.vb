@@ -172,7 +172,7 @@ Public Class frmAllCheckOutHistory
     End Sub
 
     ' Button/menu strip button
-    Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles ToolStripPrint.Click
+    Private Sub ToolStripPrint_Click(sender As Object, e As EventArgs) Handles ToolStripPrint.Click
         Dim prnDialog As New PrintDialog()
         prnDialog.Document = PrintDocument1
         prnDialog.UseEXDialog = True
@@ -380,7 +380,7 @@ Public Class frmAllCheckOutHistory
     End Sub
 
     ' Deleting a row, menu and button activation
-    Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDeleteSelected.Click
+    Private Sub btnDeleteSelected_Click(sender As Object, e As EventArgs) Handles btnDeleteSelected.Click
         sDeleteRecord()
     End Sub
 
@@ -486,7 +486,7 @@ Public Class frmAllCheckOutHistory
     End Sub
 
     ' Being able to select a row via right click
-    Private Sub CheckOutReportsInfoDataGridView_MouseUp(sender As Object, e As MouseEventArgs) Handles DataGridView1.MouseUp
+    Private Sub DataGridView1_MouseUp(sender As Object, e As MouseEventArgs) Handles DataGridView1.MouseUp
         If e.Button = MouseButtons.Right Then
             Dim ht As DataGridView.HitTestInfo
             ht = Me.DataGridView1.HitTest(e.X, e.Y)
@@ -595,12 +595,12 @@ Public Class frmAllCheckOutHistory
     End Sub
 
     ' Checking in from the Edit menu
-    Private Sub ChecktemInToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CheckItemInToolStripToolMenuItem.Click
+    Private Sub CheckItemInToolStripToolMenuItem_Click(sender As Object, e As EventArgs) Handles CheckItemInToolStripToolMenuItem.Click
         sCheckInStuff()
     End Sub
 
     ' Keeping track of selected row in Check Out Info
-    Private Sub CheckOutReportsInfoDataGridView_SelectionChanged(sender As Object, e As EventArgs) Handles DataGridView1.SelectionChanged
+    Private Sub DataGridView1_SelectionChanged(sender As Object, e As EventArgs) Handles DataGridView1.SelectionChanged
         sDeletableOrCheckInAvail()
     End Sub
 

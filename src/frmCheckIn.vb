@@ -388,7 +388,7 @@ Public Class frmCheckIn
         End Try
     End Function
 
-    Private Sub cboItems_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboCheckedOut.SelectedIndexChanged
+    Private Sub cboCheckedOut_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboCheckedOut.SelectedIndexChanged
         Call sFillItemInfo()
     End Sub
     ''' <summary>

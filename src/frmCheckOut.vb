@@ -468,9 +468,9 @@ Public Class frmCheckOut
                 .Open()
             End With
 
-            Dim SQLCases As New SqlCommand("Select InvTypeName FROM InventoryTypes WHERE InvTypeID = @InvTypeID", Conn)
-            SQLCases.Parameters.AddWithValue("@InvTypeID", id)
-            Dim SQLReader = SQLCases.ExecuteReader
+            Dim myCommand As New SqlCommand("Select InvTypeName FROM InventoryTypes WHERE InvTypeID = @InvTypeID", Conn)
+            myCommand.Parameters.AddWithValue("@InvTypeID", id)
+            Dim SQLReader = myCommand.ExecuteReader
             If SQLReader.HasRows Then
                 While SQLReader.Read
 

@@ -55,7 +55,7 @@ Public Class frmCurrentlyCheckedout
 
     End Sub
 
-    Private Sub frmAllCheckOutHistory_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmCurrentlyCheckedout_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         If isLoading = True Then
             cbxOut.Checked = False 'Default the Checked Out Between setting to off when form activated.
             DateTimePicker1.Enabled = False
@@ -143,7 +143,7 @@ Public Class frmCurrentlyCheckedout
         End Try
     End Sub
 
-    Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripPrint.Click
+    Private Sub ToolStripPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripPrint.Click
 
         Dim printD As New PrintDialog()
         printD.Document = PrintDocument1
@@ -346,7 +346,7 @@ Public Class frmCurrentlyCheckedout
 
     End Sub
 
-    Private Sub CheckOutReportsInfoDataGridView_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridView1.MouseUp
+    Private Sub DataGridView1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridView1.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Right Then
             Dim ht As DataGridView.HitTestInfo = DataGridView1.HitTest(e.X, e.Y)
             ' AndAlso binds tighter than OrElse, so the RowIndex test guards only the Cell case.
@@ -504,7 +504,7 @@ Public Class frmCurrentlyCheckedout
         End Try
     End Sub
 
-    Private Sub CheckOutReportsInfoDataGridView_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DataGridView1.SelectionChanged
+    Private Sub DataGridView1_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DataGridView1.SelectionChanged
         sCheckForItems()
     End Sub
 

@@ -381,7 +381,7 @@ Public Class frmItemsAdd
         SettingsSaved = False
     End Sub
 
-    Private Sub txtUPC_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBarcode.TextChanged
+    Private Sub txtBarcode_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBarcode.TextChanged
         SettingsSaved = False
     End Sub
 
@@ -413,7 +413,7 @@ Public Class frmItemsAdd
     ''' Activated fires each time the form regains focus; isLoading limits the reset to the first
     ''' time.
     ''' </summary>
-    Private Sub frmTypesAdd_Activated(sender As Object, e As EventArgs) Handles Me.Activated       'set focus to first textbox on screen
+    Private Sub frmItemsAdd_Activated(sender As Object, e As EventArgs) Handles Me.Activated       'set focus to first textbox on screen
         If isLoading Then
             txtName.Text = ""
             txtDescription.Text = ""
@@ -749,7 +749,7 @@ Public Class frmItemsAdd
 
     End Sub
 
-    Private Sub txtQuantity_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtQty.KeyPress
+    Private Sub txtQty_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtQty.KeyPress
         ' Only digits and backspace are accepted.
         If Not ("1234567890").Contains(e.KeyChar) AndAlso e.KeyChar <> ChrW(Keys.Back) Then
             e.Handled = True

@@ -983,7 +983,7 @@ Public Class frmItemsEdit
         End If
     End Sub
 
-    Private Sub txtQuantity_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtQty.KeyPress
+    Private Sub txtQty_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtQty.KeyPress
         ' Only digits and Backspace get through; the integer conversion on save handles anything
         ' else.
         If Not "1234567890".Contains(CStr(e.KeyChar)) AndAlso e.KeyChar <> ChrW(Keys.Back) Then e.Handled = True

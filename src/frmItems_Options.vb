@@ -16,11 +16,11 @@ Public Class frmItems_Options
     End Sub
     Private Sub sLoadSettings()
         Try
-            Dim itemCount As Specialized.StringCollection = My.Settings.ItemsColumnsVisible
+            Dim visibleList As Specialized.StringCollection = My.Settings.ItemsColumnsVisible
             ' With no saved list the collection is Nothing and Count throws, skipping to the catch
             ' before the delete option is read.
-            Dim arr(itemCount.Count - 1) As String
-            itemCount.CopyTo(arr, 0)
+            Dim arr(visibleList.Count - 1) As String
+            visibleList.CopyTo(arr, 0)
             Array.Sort(arr)
 
             cbxAllowDeleteCheckedOut.Checked = My.Settings.AllowDeleteCheckedOut

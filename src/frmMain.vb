@@ -115,7 +115,7 @@ Public Class frmMain
         Me.Close()
     End Sub
 
-    Private Sub AboutToolStripMen5uItem_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
+    Private Sub AboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
         frmAbout.ShowDialog(Me)
     End Sub
 

@@ -88,7 +88,7 @@ Public Class frmRemoveQty
         End Try
     End Sub
 
-    Private Sub txtAdd_TextChanged(sender As Object, e As KeyPressEventArgs) Handles txtRemove.KeyPress
+    Private Sub txtRemove_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtRemove.KeyPress
         Const Pattern As String = "1234567890"
         ' Only digits and backspace (code 8) are accepted. With MaxLength 8 the largest entry,
         ' 99999999, still fits in an Integer.

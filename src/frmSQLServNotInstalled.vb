@@ -19,7 +19,7 @@ Public Class frmSQLServNotInstalled
     ''' <summary>
     ''' Any close, including the title bar button, ends the whole process at once.
     ''' </summary>
-    Private Sub frmMain_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub frmSQLServNotInstalled_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
         End
 
     End Sub

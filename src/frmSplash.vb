@@ -12,7 +12,7 @@ Public Class frmSplash
     Dim CheckOutTableUpdatedCost As Boolean = False
     Dim CheckOutTableUpdatedCheckInDate As Boolean = False
     Dim CheckOutTableUpdatedQtyCheckedOut As Boolean = False
-    Dim InventoryItemsTableUdatedCost As Boolean = False
+    Dim InventoryItemsTableUpdatedCost As Boolean = False
     Dim InventoryItemsTableUpdatedPermanentCheckOut As Boolean = False
     Dim InventoryItemsTableUpdatedQuantity As Boolean = False
     Dim NeedSQL As Boolean = False
@@ -88,7 +88,7 @@ Public Class frmSplash
         End If
         wrkDeploy.RunWorkerAsync()
     End Sub
-    Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmSplash_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' Every close is cancelled until AllowClose is set. It is set only just before Me.Close at
         ' the end of start-up, so the splash cannot be dismissed early.
         If AllowClose = False Then
@@ -283,7 +283,7 @@ Public Class frmSplash
                         End If
                     ElseIf table = "InventoryItems" Then
                         If column = "InvItemCost" Then
-                            InventoryItemsTableUdatedCost = True
+                            InventoryItemsTableUpdatedCost = True
                         ElseIf column = "PermanentCheckOut" Then
                             InventoryItemsTableUpdatedPermanentCheckOut = True
                         ElseIf column = "Quantity" Then
@@ -677,7 +677,7 @@ Public Class frmSplash
 
         ' Runs before sUpdateCheckOutInfoCost, so item costs are already 0.00 when that copies
         ' them into checkout rows whose cost is NULL.
-        If InventoryItemsTableUdatedCost Then
+        If InventoryItemsTableUpdatedCost Then
             sUpdateInventoryItemsCost()
         End If
 

@@ -1,11 +1,11 @@
 Public Class frmTypesEdit
-    Dim ItemID As Integer
+    Dim TypeID As Integer
     Dim origName As String
     Dim origDesc As String
 
-    Private Sub frmTypes_Edit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmTypesEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
-            ItemID = frmTypesSet.DataGridView1.SelectedRows(0).Cells(0).Value
+            TypeID = frmTypesSet.DataGridView1.SelectedRows(0).Cells(0).Value
             origName = frmTypesSet.DataGridView1.SelectedRows(0).Cells(1).Value
             origDesc = frmTypesSet.DataGridView1.SelectedRows(0).Cells(2).Value
             txtName.Text = frmTypesSet.DataGridView1.SelectedRows(0).Cells(1).Value
@@ -52,7 +52,7 @@ Public Class frmTypesEdit
     Private Function sSaveInventoryType() As Boolean
         Try
             Dim iCurRow As Integer = frmTypesSet.DataGridView1.CurrentRow.Index
-            frmTypesSet.InventoryTypesTableAdapter.Update(txtName.Text, txtDescription.Text, ItemID, origName, origDesc, ItemID)
+            frmTypesSet.InventoryTypesTableAdapter.Update(txtName.Text, txtDescription.Text, TypeID, origName, origDesc, TypeID)
             sSaveInventoryType = True
             frmTypesSet.InventoryTypesTableAdapter.Fill(frmTypesSet.DataSet1.InventoryTypes)
             frmTypesSet.DataGridView1.Rows.Item(iCurRow).Selected = True

@@ -19,7 +19,7 @@ Public Class frmTypesSet
     ''' <summary>
     ''' To load the tables of items and types and to set up the grid and the menus
     ''' </summary>
-    Private Sub frmSetTypes_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmTypesSet_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         Try
             MenuStrip1.Renderer = New CustomMenuStripRenderer()
@@ -63,7 +63,7 @@ Public Class frmTypesSet
 
     End Sub
 
-    Private Sub btnAddNew_Click_1(sender As System.Object, e As System.EventArgs) Handles btnAddNew.Click
+    Private Sub btnAddNew_Click(sender As System.Object, e As System.EventArgs) Handles btnAddNew.Click
 
         If frmMain.Registered = False Then
             ' Select() with no filter returns every row, so a fourth type is refused once three
@@ -179,7 +179,7 @@ Public Class frmTypesSet
 
     '!-------- All the code below is, used to print contents -------!
 
-    Private Sub btnPrint_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripPrint.Click
+    Private Sub ToolStripPrint_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripPrint.Click
 
         ' A new dialog is built on each print. It shares PrintDocument1 with preview and page
         ' setup, so their settings carry over.
