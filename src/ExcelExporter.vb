@@ -25,18 +25,11 @@ Class ExcelExporter
                 End Try
             End If
 
-            Dim sortedColumnHeaders = dgv.Columns.Cast(Of DataGridViewColumn).
-                Where(Function(col) col.Visible).
-                OrderBy(Function(col) col.DisplayIndex).
-                Select(Function(col) col.Name).
-                ToList()
-
 #Disable Warning BC42016
 
-            Dim t As New DataTable
             ' Any exception inside the conversion gives Nothing here, and the outer Catch then
             ' reports it.
-            t = DataGridViewToDataTable(dgv)
+            Dim t As DataTable = DataGridViewToDataTable(dgv)
 
             Dim Options = New InsertDataTableOptions()
 
@@ -197,11 +190,6 @@ Class ExcelExporter
             Next
 
             Columns = Columns.OrderBy(Function(c) c.DisplayIndex).ToList()
-
-            Dim sortedColumnHeaders = dtg.Columns.Cast(Of DataGridViewColumn).
-                                    OrderBy(Function(column) column.DisplayIndex).
-                                    Select(Function(column) column.Name).
-                                    ToList()
 
             For Each col In Columns
                 Dim dc As DataColumn = New DataColumn

@@ -12,7 +12,7 @@ Public Class clsCheckForSpecialNews
 
     Public Shared Sub Main()
         Try
-            Dim Readerweb As HttpWebRequest = CType(WebRequest.Create("http://www.updates.example/downloads/InAppInfo/news.html".ToString()), HttpWebRequest)
+            Dim Readerweb As HttpWebRequest = CType(WebRequest.Create("http://www.updates.example/downloads/InAppInfo/news.html"), HttpWebRequest)
             Dim Webresp As HttpWebResponse = CType(Readerweb.GetResponse(), HttpWebResponse)
             Dim W As Stream = Webresp.GetResponseStream()
             Dim buffer As Byte() = New Byte(100000) {}

@@ -11,7 +11,7 @@ Class clsCheckForUpdate
 
     Public Shared Sub Main()
         Try
-            Dim Readerweb As HttpWebRequest = CType(WebRequest.Create("http://www.updates.example/downloads/InAppInfo/version.html".ToString()), HttpWebRequest)
+            Dim Readerweb As HttpWebRequest = CType(WebRequest.Create("http://www.updates.example/downloads/InAppInfo/version.html"), HttpWebRequest)
             Dim Webresp As HttpWebResponse = CType(Readerweb.GetResponse(), HttpWebResponse)
             Dim W As Stream = Webresp.GetResponseStream()
             Dim buffer As Byte() = New Byte(100000) {}

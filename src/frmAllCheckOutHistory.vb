@@ -120,8 +120,8 @@ Public Class frmAllCheckOutHistory
             ' "03,70,True,2". The display index is padded to two digits so the plain string sort
             ' in LoadColumns orders entries by display index; "10" would otherwise sort before
             ' "2".
-            colList.Add(String.Format("{0}", col.DisplayIndex.ToString("D2") & "," & col.Width.ToString _
-                        & "," & col.Visible.ToString & "," & columnIndex.ToString))
+            colList.Add(col.DisplayIndex.ToString("D2") & "," & col.Width.ToString _
+                        & "," & col.Visible.ToString & "," & columnIndex.ToString)
             columnIndex += 1
         Next
         My.Settings.AllCheckOutColumns = colList
@@ -423,7 +423,7 @@ Public Class frmAllCheckOutHistory
                                 End If
                                 DataGridView1.Rows(CurrentIndex).Selected = True
                                 Dim firstCol As DataGridViewColumn = DataGridView1.Columns.FirstVisibleColumn()
-                                DataGridView1.CurrentCell = CType(DataGridView1(firstCol.Index, CurrentIndex), DataGridViewCell)
+                                DataGridView1.CurrentCell = DataGridView1(firstCol.Index, CurrentIndex)
                             End If
 
                         End If
@@ -497,7 +497,7 @@ Public Class frmAllCheckOutHistory
                 DataGridView1.ClearSelection()
                 DataGridView1.Rows(ht.RowIndex).Selected = True
                 Dim firstCol As DataGridViewColumn = DataGridView1.Columns.FirstVisibleColumn()
-                DataGridView1.CurrentCell = CType(DataGridView1(firstCol.Index, ht.RowIndex), DataGridViewCell)
+                DataGridView1.CurrentCell = DataGridView1(firstCol.Index, ht.RowIndex)
                 ' Check what menu items should be accessible based on selected index
                 sDeletableOrCheckInAvail()
                 ' The context menu is attached only long enough to show it, then detached on the
@@ -549,7 +549,7 @@ Public Class frmAllCheckOutHistory
                 ' Reselect appropriate row and scroll to first visible cell
                 DataGridView1.Rows(CurrentIndex).Selected = True
                 Dim firstCol As DataGridViewColumn = DataGridView1.Columns.FirstVisibleColumn()
-                DataGridView1.CurrentCell = CType(DataGridView1(firstCol.Index, CurrentIndex), DataGridViewCell)
+                DataGridView1.CurrentCell = DataGridView1(firstCol.Index, CurrentIndex)
                 Me.Cursor = Cursors.Default
             End If
         Catch ex As Exception
@@ -729,7 +729,7 @@ Public Class frmAllCheckOutHistory
                 ' Reselect appropriate row and scroll to first visible cell
                 DataGridView1.Rows(CurrentIndex).Selected = True
                 Dim firstCol As DataGridViewColumn = DataGridView1.Columns.FirstVisibleColumn()
-                DataGridView1.CurrentCell = CType(DataGridView1(firstCol.Index, CurrentIndex), DataGridViewCell)
+                DataGridView1.CurrentCell = DataGridView1(firstCol.Index, CurrentIndex)
 
                 sDeletableOrCheckInAvail()
                 Me.Cursor = Cursors.Default

@@ -26,7 +26,6 @@ Public Class frmBugReport
     End Sub
     Public Sub SendMail(strAttachment As String, strSubject As String, strBody As String)
 
-        Dim MyEmailSpliter() As String = {";", ","}
 
         Const strMailSvr As String = "mail.bugreports.example"
         Const strFrom As String = "inventoryManager@bugreports.example"
@@ -126,7 +125,7 @@ Public Class frmBugReport
     Private Sub OpenFileDialog1_FileOk(sender As Object, e As CancelEventArgs) Handles OpenFileDialog1.FileOk
         ' The stream is only opened and closed; only the path is kept for SendMail.
         Dim attachPath As IO.Stream = OpenFileDialog1.OpenFile()
-        txtAttachment.Text = OpenFileDialog1.FileName.ToString()
+        txtAttachment.Text = OpenFileDialog1.FileName
 
         If (attachPath IsNot Nothing) Then
             attachPath.Close()

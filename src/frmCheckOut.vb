@@ -254,7 +254,7 @@ Public Class frmCheckOut
         Try
 
             Dim index As Integer = cboTypes.SelectedValue
-            InventoryItemsBindingSource.Filter = String.Format("InvType = '" & index & "' AND CheckedOut = FALSE")
+            InventoryItemsBindingSource.Filter = "InvType = '" & index & "' AND CheckedOut = FALSE"
             dr = Me.DataSet1.InventoryItems.Select("InvType = '" & index & "' AND CheckedOut = FALSE")
 
             If dr.GetUpperBound(0) > -1 Then ' to prevent crash if type has no catagory

@@ -80,11 +80,10 @@ Public Class frmCurrentlyCheckedout
         For Each DisplayColumn In DataGridView1.Columns
             ' Each entry is "DisplayIndex,Width,Visible,ColumnIndex", e.g. "02,70,True,2";
             ' LoadColumns parses fields in exactly this order.
-            StringC.Add(String.Format("{0}", _
-                        DisplayColumn.DisplayIndex.ToString("D2") & "," & _
+            StringC.Add(DisplayColumn.DisplayIndex.ToString("D2") & "," & _
                         DisplayColumn.Width.ToString & "," & _
                         DisplayColumn.Visible.ToString & "," & _
-                        i.ToString))
+                        i.ToString)
             i = i + 1
         Next
 
@@ -126,8 +125,8 @@ Public Class frmCurrentlyCheckedout
                 ' The fourth field is the column's position in the designer's Columns collection,
                 ' so saved settings map back only while that column order stays the same.
                 Dim index As Integer = Integer.Parse(s(3))
-                DataGridView1.Columns(index).DisplayIndex = CType(Short.Parse(s(0)), Integer)
-                DataGridView1.Columns(index).Width = CType(Short.Parse(s(1)), Integer)
+                DataGridView1.Columns(index).DisplayIndex = Short.Parse(s(0))
+                DataGridView1.Columns(index).Width = Short.Parse(s(1))
                 DataGridView1.Columns(index).Visible = Boolean.Parse(s(2))
             Next
 
@@ -357,7 +356,7 @@ Public Class frmCurrentlyCheckedout
 
                 ' Making the clicked row current lets sCheckForItems read that row's
                 ' PermanentCheckOut value before the menu opens.
-                DataGridView1.CurrentCell = CType(DataGridView1(firstVisibleColumn.Index, ht.RowIndex), DataGridViewCell) ' item to set as current cell
+                DataGridView1.CurrentCell = DataGridView1(firstVisibleColumn.Index, ht.RowIndex) ' item to set as current cell
                 Call sCheckForItems()
 
                 ' The context menu is attached only while it is shown and detached afterwards, so
@@ -411,7 +410,7 @@ Public Class frmCurrentlyCheckedout
                     If idx > 0 Then idx -= 1 'if the current index is greater than 0, subtract 1 from idx
                     Me.DataGridView1.Rows(idx).Selected = True ' set the selection to the idx, limiting the out of range error we were getting before.
                     Dim firstVisibleColumn As DataGridViewColumn = DataGridView1.Columns.FirstVisibleColumn()
-                    DataGridView1.CurrentCell = CType(DataGridView1(firstVisibleColumn.Index, idx), DataGridViewCell) ' item to set as current cell
+                    DataGridView1.CurrentCell = DataGridView1(firstVisibleColumn.Index, idx) ' item to set as current cell
 
                 End If
             End If
@@ -585,7 +584,7 @@ Public Class frmCurrentlyCheckedout
                 If Me.DataGridView1.Rows.Count > 0 Then ' if there is at least one row
                     Me.DataGridView1.Rows(idx).Selected = True ' set the selection to the idx, limiting the out of range error we were getting before.
                     Dim firstVisibleColumn As DataGridViewColumn = DataGridView1.Columns.FirstVisibleColumn()
-                    DataGridView1.CurrentCell = CType(DataGridView1(firstVisibleColumn.Index, idx), DataGridViewCell) ' item to set as current cell
+                    DataGridView1.CurrentCell = DataGridView1(firstVisibleColumn.Index, idx) ' item to set as current cell
 
                 End If
             End If

@@ -58,8 +58,8 @@ Public Class frmItemsSet
         For Each col As DataGridViewColumn In DataGridView1.Columns
             ' "displayIndex,width,visible,columnIndex", display index padded so the sort in
             ' LoadColumns follows display order.
-            colList.Add(String.Format("{0}", col.DisplayIndex.ToString("D2") & "," & col.Width.ToString _
-                        & "," & col.Visible.ToString & "," & columnIndex.ToString))
+            colList.Add(col.DisplayIndex.ToString("D2") & "," & col.Width.ToString _
+                        & "," & col.Visible.ToString & "," & columnIndex.ToString)
             columnIndex += 1
         Next
         My.Settings.ItemsColumns = colList

@@ -1,5 +1,4 @@
 Public Class frmItems_Options
-    Private checkBoxes As CheckBox()
     Private isLoading As Boolean = True
 
     Private Sub frmItems_Options_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -31,7 +30,6 @@ Public Class frmItems_Options
                 ' Each entry is "visibility,TabIndex", e.g. "True,3" sets the checkbox whose
                 ' TabIndex is 3.
                 Dim isVisible As Boolean = Boolean.Parse(strArray(0))
-                Dim setColumns As New Specialized.StringCollection
                 For Each chkBox As CheckBox In GroupBox1.Controls
                     If strArray(1) = chkBox.TabIndex Then
                         chkBox.Checked = isVisible
@@ -41,7 +39,6 @@ Public Class frmItems_Options
             Next
         Catch ex As NullReferenceException
             ' With no saved list, every column is shown.
-            Dim setColumns As New Specialized.StringCollection
             For Each chkBox As CheckBox In GroupBox1.Controls
                 chkBox.Checked = True
             Next
@@ -62,7 +59,7 @@ Public Class frmItems_Options
         If valueFound Then
             Dim setColumns As New Specialized.StringCollection
             For Each chkBox As CheckBox In GroupBox1.Controls
-                setColumns.Add(String.Format("{0}", chkBox.Checked & "," & chkBox.TabIndex.ToString))
+                setColumns.Add(chkBox.Checked & "," & chkBox.TabIndex.ToString)
                 ' TabIndex doubles as the grid column index, so TabIndex 0–14 must follow
                 ' DataGridView1's column order.
                 frmItemsSet.DataGridView1.Columns(chkBox.TabIndex).Visible = chkBox.Checked

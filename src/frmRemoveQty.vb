@@ -90,9 +90,9 @@ Public Class frmRemoveQty
 
     Private Sub txtRemove_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtRemove.KeyPress
         Const Pattern As String = "1234567890"
-        ' Only digits and backspace (code 8) are accepted. With MaxLength 8 the largest entry,
+        ' Only digits and backspace are accepted. With MaxLength 8 the largest entry,
         ' 99999999, still fits in an Integer.
-        If Not Pattern.Contains(e.KeyChar) AndAlso Asc(e.KeyChar) <> 8 Then e.Handled = True
+        If Not Pattern.Contains(e.KeyChar) AndAlso e.KeyChar <> ChrW(Keys.Back) Then e.Handled = True
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click

@@ -351,7 +351,6 @@ Public Class frmSplash
     End Sub
     Private Sub sUpdateCheckOutInfoTableItemInfo()
         Dim conn As New SqlConnection
-        Dim conn2 As New SqlConnection
         Try
             conn.ConnectionString = My.Settings.InvManDB1ConnectionString1 & ";MultipleActiveResultSets=True"
             conn.Open() 'Opens the SQL connection
@@ -375,9 +374,6 @@ Public Class frmSplash
         Finally
             If conn.State = ConnectionState.Open Then
                 conn.Close()
-            End If
-            If conn2.State = ConnectionState.Open Then
-                conn2.Close()
             End If
         End Try
     End Sub
@@ -436,7 +432,6 @@ Public Class frmSplash
     End Sub
     Private Sub sUpdateCheckOutInfoTablePermCheckOut()
         Dim conn As New SqlConnection
-        Dim conn2 As New SqlConnection
         Try
             conn.ConnectionString = My.Settings.InvManDB1ConnectionString1 & ";MultipleActiveResultSets=True"
             conn.Open() 'Opens the SQL connection
@@ -455,14 +450,10 @@ Public Class frmSplash
             If conn.State = ConnectionState.Open Then
                 conn.Close()
             End If
-            If conn2.State = ConnectionState.Open Then
-                conn2.Close()
-            End If
         End Try
     End Sub
     Private Sub sUpdateCheckOutInfoTableQtyCheckedOut()
         Dim conn As New SqlConnection
-        Dim conn2 As New SqlConnection
         Try
             conn.ConnectionString = My.Settings.InvManDB1ConnectionString1 & ";MultipleActiveResultSets=True"
             conn.Open() 'Opens the SQL connection
@@ -480,9 +471,6 @@ Public Class frmSplash
         Finally
             If conn.State = ConnectionState.Open Then
                 conn.Close()
-            End If
-            If conn2.State = ConnectionState.Open Then
-                conn2.Close()
             End If
         End Try
     End Sub
