@@ -101,6 +101,7 @@ Public Class frmAllCheckOutHistory
             ' Checking All Types also disables the type combo through its CheckedChanged handler.
             cbxAllTypes.Checked = True
             cboTypes.Enabled = False
+            CheckOutReportsInfoBindingSource.Filter = ""
             isLoading = False
         End If
     End Sub

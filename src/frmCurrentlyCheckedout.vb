@@ -64,6 +64,7 @@ Public Class frmCurrentlyCheckedout
             txtCheckedOutToFilter.Text = ""
             cbxAllTypes.Checked = True
             cboTypes.Enabled = False
+            Me.CheckOutReportsInfoBindingSource.Filter = "CheckedInDate is NULL"
             isLoading = False
         End If
     End Sub

@@ -106,6 +106,31 @@ Public Class ReportTests
                End Sub)
     End Sub
 
+    ' Reopened, the list is whole again, as the reset filter panel says.
+    <Fact>
+    Public Sub CurrentlyCheckedOutOpensAgainUnfiltered()
+        UI.Run(Sub()
+                   Program.Start()
+                   Db.Reset()
+                   Dim t = Db.AddType("Tools")
+                   AddCheckOut(Db.AddItem(t, "Drill", 3), "Drill", "Ann", 1, Today)
+                   AddCheckOut(Db.AddItem(t, "Saw", 3), "Saw", "Bob", 1, Today)
+                   UI.Watch(Forms.frmCurrentlyCheckedout)
+                   UI.Drive(Sub() Forms.frmMain.btnCurrentlyCheckedOut.PerformClick(),
+                            UI.Step(Of frmCurrentlyCheckedout)(Sub(f)
+                                                                   f.txtCheckedOutToFilter.Text = "bob"
+                                                                   f.btnFilter.PerformClick()
+                                                                   f.Close()
+                                                               End Sub, AddressOf UI.Activated))
+                   UI.Drive(Sub() Forms.frmMain.btnCurrentlyCheckedOut.PerformClick(),
+                            UI.Step(Of frmCurrentlyCheckedout)(Sub(f)
+                                                                   Assert.Equal("", f.txtCheckedOutToFilter.Text)
+                                                                   Assert.Equal("Drill,Saw", Names(f.DataGridView1, "ItemName"))
+                                                                   f.Close()
+                                                               End Sub, AddressOf UI.Activated))
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub CurrentlyCheckedOutEditsNotesHidesColumnsAndPreviews()
         UI.Run(Sub()
@@ -217,6 +242,35 @@ Public Class ReportTests
                    End Try
                    Assert.Equal({"Are you sure you want to delete this record?"}, texts)
                    Assert.Equal(0, Db.Scalar("SELECT COUNT(*) FROM CheckOutInfo WHERE CheckOutID = @p0", bob))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CheckOutHistoryOpensAgainUnfiltered()
+        UI.Run(Sub()
+                   Program.Start()
+                   Db.Reset()
+                   Dim drill = Db.AddItem(Db.AddType("Tools"), "Drill", 3)
+                   AddCheckOut(drill, "Drill", "Ann", 1, Today)
+                   AddCheckOut(drill, "Drill", "Bob", 1, Today.AddDays(-2), Today.AddDays(-1))
+                   UI.Watch(Forms.frmAllCheckOutHistory)
+                   Forms.frmMain.Registered = True
+                   Try
+                       UI.Drive(Sub() Forms.frmMain.btnCheckOutHistory.PerformClick(),
+                                UI.Step(Of frmAllCheckOutHistory)(Sub(f)
+                                                                      f.txtCheckedOutToFilter.Text = "bob"
+                                                                      f.btnFilter.PerformClick()
+                                                                      f.Close()
+                                                                  End Sub, AddressOf UI.Activated))
+                       UI.Drive(Sub() Forms.frmMain.btnCheckOutHistory.PerformClick(),
+                                UI.Step(Of frmAllCheckOutHistory)(Sub(f)
+                                                                      Assert.Equal("", f.txtCheckedOutToFilter.Text)
+                                                                      Assert.Equal("Ann,Bob", Names(f.DataGridView1, "CheckedOutTo"))
+                                                                      f.Close()
+                                                                  End Sub, AddressOf UI.Activated))
+                   Finally
+                       Forms.frmMain.Registered = False
+                   End Try
                End Sub)
     End Sub
 
